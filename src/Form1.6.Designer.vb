@@ -1,0 +1,65 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents lblRPDO5 As Label
+    Friend WithEvents lblRPDO4 As Label
+    Friend WithEvents Timer2 As Timer
+    Friend WithEvents cbSensorPower As CheckBox
+    Friend WithEvents cbTempType As ComboBox
+    Friend WithEvents cbInvalidConfig As CheckBox
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents tsParttype As ToolStripDropDownButton
+    Friend WithEvents tsJ1939 As ToolStripMenuItem
+    Friend WithEvents tsDPLogic As ToolStripMenuItem
+    Friend WithEvents tsCANopen As ToolStripMenuItem
+    Friend WithEvents tabTxRates As TabPage
+    Friend WithEvents tlTransmissionRates As TableLayoutPanel
+    Friend WithEvents numTxDIGIN As NumericUpDown
+    Friend WithEvents numTxAD2 As NumericUpDown
+    Friend WithEvents numTxAD3 As NumericUpDown
+    Friend WithEvents numTxAD4 As NumericUpDown
+    Friend WithEvents numTxAD5 As NumericUpDown
+    Friend WithEvents lblTxDIGIN As Label
+    Friend WithEvents lblTxAD2 As Label
+    Friend WithEvents lblTxAD3 As Label
+    Friend WithEvents lblTxAD4 As Label
+    Friend WithEvents lblTxAD5 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents ToolStripDropDownButton2 As ToolStripDropDownButton
+    Friend WithEvents SaveToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents AllToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CommuncationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ApplicationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RestoreToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AllToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents CommuncationToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents CheckBox2 As CheckBox
+    Friend WithEvents ApplicationToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents tb34044 As ToolStripMenuItem
+    Friend WithEvents tb40044 As ToolStripMenuItem
+    Friend WithEvents lblDPLFd7 As Label
+    Friend WithEvents tabPorts As TabPage
+    Friend WithEvents tblPorts As TableLayoutPanel
+    Friend WithEvents lblDirectA As Label
+    Friend WithEvents lblCommandA As Label
+    Friend WithEvents lblPinStat As Label
+    Friend WithEvents lblPinName As Label
+    Friend WithEvents lblPin7A As Label
+    Friend WithEvents lblPin6A As Label
+    Friend WithEvents lblPin5A As Label
+    Friend WithEvents lblPin4A As Label
+    Friend WithEvents lblPin3A As Label
+    Friend WithEvents lblPin2A As Label
+    Friend WithEvents lblPin1A As Label
+    Friend WithEvents cbDir2B As CheckBox
+    Friend WithEvents cbDir4B As CheckBox
+    Friend WithEvents cbDir5B As CheckBox
+End Class
