@@ -522,6 +522,14 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Asks the CANopen node at AddressOffset to restore its default parameters (0x1011 sub 1,
+    ''' "load"), as Restore All does.
+    ''' </summary>
+    Private Sub ResetEEPROM()
+        TxRS232(New Byte() {0, 0, 6, AddressOffset}, New Byte() {&H23, &H11, &H10, 1, &H6C, &H6F, &H61, &H64}, False, True, 8)
+    End Sub
+
     Private Sub bCnfg8B_ClientSizeChanged(sender As System.Object, e As System.EventArgs) Handles bCnfg8B.ClientSizeChanged
 
     End Sub

@@ -49,6 +49,35 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Runs the ui_update ShowHide_ routine of the chosen part, then applies every *_Visible and
+    ''' *_Enabled flag it sets to the control of that name. A flag with no control is left.
+    ''' </summary>
+    Private Sub ShowHidePorts()
+        Select Case HardwareID
+            Case ID_34044_1 : ShowHide_34044_201()
+            Case ID_34044_2 : ShowHide_34044_202()
+            Case ID_34044_3 : ShowHide_34044_203()
+            Case ID_34044_4 : ShowHide_34044_204()
+            Case ID_34044_5 : ShowHide_34044_205()
+            Case ID_34044_7 : ShowHide_34044_207()
+            Case ID_40044_1 : ShowHide_40044_201()
+            Case ID_40044_2 : ShowHide_40044_202()
+            Case ID_40044_5 : ShowHide_40044_205()
+            Case ID_40010_1 : ShowHide_40010_201()
+            Case Else : Exit Sub
+        End Select
+
+        For Each flag As Reflection.FieldInfo In GetType(ui_update).GetFields()
+            Dim parts() As String = flag.Name.Split("_"c)
+            If parts.Length <> 2 Then Continue For
+            Dim found() As Control = Me.Controls.Find(parts(0), True)
+            If found.Length = 0 Then Continue For
+            If parts(1) = "Visible" Then found(0).Visible = CBool(flag.GetValue(Nothing))
+            If parts(1) = "Enabled" Then found(0).Enabled = CBool(flag.GetValue(Nothing))
+        Next
+    End Sub
+
 #End Region
 
 

@@ -19,7 +19,7 @@ Partial Module modProcessUI
             ' key "66051". Str puts a leading space before non-negative numbers, and Trim removes
             ' it so the key matches the stored decimal string. MSG_J939_DPLF1(3) + AddressOffset
             ' must stay within 0–255 to fit in one byte of the array.
-            Dim PGN As String = Trim(Str(BitConverter.ToUInt32(({MSG_J939_DPLF1(3) + AddressOffset, MSG_J939_DPLF1(2), MSG_J939_DPLF1(1), MSG_J939_DPLF1(0)}), 0)))
+            Dim PGN As String = Trim(Str(BitConverter.ToUInt32((New Byte() {MSG_J939_DPLF1(3) + AddressOffset, MSG_J939_DPLF1(2), MSG_J939_DPLF1(1), MSG_J939_DPLF1(0)}), 0)))
             ' When no message with this key has arrived, the method returns before touching any
             ' flag or label.
             If IncomingCANMessages.Contains(PGN) = False Then

@@ -9,35 +9,6 @@ Module modProcessUI
     'Program: modProcessUI.vb
     '  - Update continuously updated UI elements after incoming network messages
 
-    Public ui_lblInput1A As String
-    Public ui_lblInput1B As String
-    Public ui_lblInput2A As String
-    Public ui_lblInput2B As String
-    Public ui_lblInput3A As String
-    Public ui_lblInput3B As String
-    Public ui_lblInput4A As String
-    Public ui_lblInput4B As String
-    Public ui_lblInput5A As String
-    Public ui_lblInput5B As String
-    Public ui_lblInput6A As String
-    Public ui_lblInput6B As String
-    Public ui_lblInput7A As String
-    Public ui_lblInput7B As String
-    Public ui_lblInput8A As String
-    Public ui_lblInput8B As String
-
-    ''' <summary>
-    ''' Output status text exists only for channels 1A to 4B. Channels 5A to 8B are only ever
-    ''' decoded as inputs.
-    ''' </summary>
-    Public ui_outStat1A As String
-    Public ui_outStat1B As String
-    Public ui_outStat2A As String
-    Public ui_outStat2B As String
-    Public ui_outStat3A As String
-    Public ui_outStat3B As String
-    Public ui_outStat4A As String
-    Public ui_outStat4B As String
 
     ''' <summary>
     ''' Decodes the digital-input status message into the ui_ strings. Channel n (0 for 1A, 1 for

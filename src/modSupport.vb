@@ -11,6 +11,12 @@ Module modSupport
         J1939
         CANOpen
         DPLogic
+        ' Read as HardwareType.WHn but compared with HardwareID (ExportConfigMessages, GetPortVal); no
+        ' part is tied to them, so they take values no part has.
+        WH4 = 104
+        WH6 = 106
+        WH8 = 108
+        WH10 = 110
     End Enum
 
     ''' <summary>
@@ -45,17 +51,27 @@ Module modSupport
         Disabled
         [Digital_Positive]
         [Digital_Ground]
-        [Analog_4_to_20ma]
-        [Analog_0_to_5v]
+        ' The command-factor names UpdateOutput uses share the mode codes whose command boxes
+        ' UpdatePortFields30 gives 1 (x10), 2 (x100) or 3 (x1000) decimal places. Each stands just
+        ' before or after its twin so that ToString still gives the twin's name.
+        PWM_Bipolar = 3
+        [Analog_4_to_20ma] = 3
+        Analog = 4
+        [Analog_0_to_5v] = 4
         [Analog_0_to_10v]
+        Unipolar_PWM = 5
         [Analog_0_to_32v]
+        H_Bridge_Centered_PWM = 6
         [Frequency]
+        AuxIO7_Standard_PWM = 7
         [Counter]
         [RatioMetric]
         [Encoder]
         [OnOff]
-        [Percent]
-        [PWMi]
+        PWM_Positive = 12
+        [Percent] = 12
+        Potentiometer = 13
+        [PWMi] = 13
         ''' <summary>
         ''' The explicit 15 leaves 14 unused, and the following members take 16 and 17. Members from
         ''' Disabled to Encoder keep the same numeric values as InModes, 0 to 10.
@@ -63,6 +79,10 @@ Module modSupport
         [Ratiometric_20_80] = 15
         [Ratiometric_50]
         [Analog_0_10]
+        ' No mode code is left for these three, so their branches stay unreachable.
+        H_Bridge_Bipolar_PWM = 100
+        H_Bridge_Unipolar_PWM = 101
+        Potentiometer_Torsion = 102
     End Enum
 
     Public HardwareID As Integer
@@ -84,6 +104,92 @@ Module modSupport
     Friend Const ID_40044_4 As Integer = 44
     Friend Const ID_40044_5 As Integer = 45
     Friend Const ID_40010_1 As Integer = 81
+
+    ' The model names DefaultMainForm30 selects on; its comments give their parts. ID_6072 stands
+    ' with 43 and 44 as 6 does in the other per-part Selects.
+    Friend Const ID_PROTOTYPE As Integer = ID_34044_1
+    Friend Const ID_2072 As Integer = ID_34044_2
+    Friend Const ID_4072 As Integer = ID_34044_3
+    Friend Const ID_6032 As Integer = ID_34044_4
+    Friend Const ID_8072 As Integer = ID_34044_5
+    Friend Const ID_3072 As Integer = ID_34044_7
+    Friend Const ID_5072SP As Integer = ID_40044_1
+    Friend Const ID_6082 As Integer = ID_40044_2
+    Friend Const ID_5072LM As Integer = ID_40044_5
+    Friend Const ID_6072 As Integer = 6
+
+    ''' <summary>
+    ''' The parts the bulk mode handlers (cbXXXMode_SelectedIndexChanged) lay out, by the ports and
+    ''' mode lists of each part's layout in DefaultMainForm30.
+    ''' </summary>
+    Friend Enum IDModels
+        IDM96Cmd = ID_34044_1
+        IDM30MNET = ID_34044_2
+        IDP6000 = ID_34044_3
+        IDM3012 = ID_34044_4
+        IDW4000 = ID_34044_7
+        IDM366 = ID_40044_1
+        IDZ3000 = ID_40044_2
+        IDN8448 = ID_40010_1
+    End Enum
+
+    ''' <summary>
+    ''' The CANopen parts 1 to 5, by sensor power, mode boxes, gains and counters each one loads.
+    ''' </summary>
+    Friend Enum MCP
+        Heated_Mirror = ID_34044_1
+        Heated_Gauges = ID_34044_2
+        Heated_Wiper = ID_34044_3
+        Punching = ID_34044_4
+        Stand_Alone_AD = ID_34044_5
+    End Enum
+
+    ''' <summary>
+    ''' The CANopen parts 1 to 5, by the RPDOs each one drives and the TPDOs it maps.
+    ''' </summary>
+    Friend Enum HardwareTypes
+        KONEASCENDING = ID_34044_1
+        VELDADEX_Cubic_Transition = ID_34044_2
+        VELDADEX_Cubic_Rig = ID_34044_3
+        VELDADEX_Cubic_Rig_2 = ID_34044_4
+        VELDADEX_Descending = ID_34044_5
+    End Enum
+
+    ''' <summary>
+    ''' No file ties these models to an offered part, so each has a value no part has.
+    ''' </summary>
+    Friend Enum eHWID
+        PMD_IO = 100
+        SINGLE_FEED
+        Single_PMD_Feed
+        Thermal
+        Thermal_5_Relay
+        Dual_5_Feed
+        high_density_feed
+        blender
+        UNDEFINED
+    End Enum
+
+    ''' <summary>
+    ''' Port modes of the frequency inputs, as the CANopen TPDO decoders read them: 7 and 8 give
+    ''' frequency and duty, 10 one 32-bit value.
+    ''' </summary>
+    Friend Enum ePort_Type
+        PT_PWM_DSP_In = 7
+        PT_Dedicated_PWM_In = 8
+        PT_Freq_In = 10
+    End Enum
+
+    ''' <summary>
+    ''' Port functions of the WHn types only, which no part reaches.
+    ''' </summary>
+    Friend Enum FuncType
+        AnalogOutFloat = 100
+        AnalogOutShort
+        DigitalOut
+        PwmOut
+        Counter
+    End Enum
 
 
     Enum PortTypes

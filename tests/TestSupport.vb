@@ -1,0 +1,54 @@
+Imports System.Threading
+
+''' <summary>
+''' Shared test plumbing: a fresh main form (the program's own default instance Form1) and a
+''' closer for the modal dialogs the program opens (message boxes, the EULA).
+''' </summary>
+Friend Module TestSupport
+
+    ''' <summary>The titles and texts of the dialogs closed since the last FreshForm.</summary>
+    Public ClosedDialogs As New List(Of String)
+    Private WithEvents closer As New System.Windows.Forms.Timer With {.Interval = 50}
+
+    Private Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal Then
+                ' Mono draws a message box's text itself and keeps it in msgbox_text.
+                Dim message As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                ClosedDialogs.Add(f.Text & ": " & If(message IsNot Nothing, message.GetValue(f), String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                f.DialogResult = If(AnswerYes, DialogResult.Yes, DialogResult.OK)
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>What a Yes/No message box is answered with.</summary>
+    Public AnswerYes As Boolean = True
+
+    ''' <summary>
+    ''' Disposes the default Form1 and loads a new one, as the program's start does. Dialogs it
+    ''' opens on the way are closed and recorded.
+    ''' </summary>
+    Public Function FreshForm() As elveTec.Form1
+        closer.Start()
+        ClosedDialogs.Clear()
+        Dim old As elveTec.Form1 = elveTec.My.MyProject.Forms.m_Form1
+        If old IsNot Nothing Then
+            old.Dispose()
+            elveTec.My.MyProject.Forms.m_Form1 = Nothing
+        End If
+        Dim f As elveTec.Form1 = elveTec.My.MyProject.Forms.Form1
+        f.Show()
+        Pump(100)
+        Return f
+    End Function
+
+    ''' <summary>Runs the message loop (timers, dialogs) for the given milliseconds.</summary>
+    Public Sub Pump(ms As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While sw.ElapsedMilliseconds < ms
+    End Sub
+End Module
