@@ -618,4 +618,59 @@ Partial Public Class Form1
     End Sub
 
 
+#Region "Connect"
+
+    ''' <summary>
+    ''' Connects through PCAN (settings device not 0) or the serial gateway, or disconnects when
+    ''' connected.
+    ''' </summary>
+    Private Sub tsConnect_Click(sender As Object, e As EventArgs) Handles tsConnect.Click
+        If Connected Then
+            Disconnect()
+        ElseIf UsePCAN Then
+            SetPCANBaud(MyBitRate)
+            Dim status As Peak.Can.Basic.TPCANStatus = Peak.Can.Basic.PCANBasic.Initialize(m_PcanHandle, m_Baudrate)
+            If status = Peak.Can.Basic.TPCANStatus.PCAN_ERROR_OK Then
+                Connected = True
+                tmrRead.Start()
+                tsStatus.Text = "Connected PCAN channel " & Hex(m_PcanHandle) & "h at " & MyBitRate & " bit/s"
+            Else
+                MsgBox(GetFormatedError(status), vbExclamation)
+                tsStatus.Text = "Disconnected"
+            End If
+        Else
+            ConnectCOM(True)
+            tsStatus.Text = TransferStatusMsg
+        End If
+        tsConnect.Text = If(Connected, "Disconnect", "Connect")
+    End Sub
+
+    Private Sub Disconnect()
+        If Not Connected Then Exit Sub
+        If tmrRead.Enabled Then
+            tmrRead.Stop()
+            Connected = False
+            Peak.Can.Basic.PCANBasic.Uninitialize(m_PcanHandle)
+            tsStatus.Text = "Disconnected"
+        Else
+            ConnectCOM(False)
+            tsStatus.Text = TransferStatusMsg
+        End If
+        tsConnect.Text = "Connect"
+    End Sub
+
+    ''' <summary>
+    ''' The PCAN path's service: what COMService does for the serial gateway.
+    ''' </summary>
+    Private Sub tmrRead_Tick(sender As Object, e As EventArgs) Handles tmrRead.Tick
+        ReadMessages()
+        TransmitTask()
+    End Sub
+
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Disconnect()
+    End Sub
+
+#End Region
+
 End Class

@@ -21,7 +21,7 @@ Public Module modCAN
     Public ControllerAddress As Integer = 209
 
 
-    Private TransferStatusMsg As String
+    Public TransferStatusMsg As String
 
     'LED Definitions
     'Bit-Pair 0

@@ -34,6 +34,7 @@ Friend Module TestSupport
         ClosedDialogs.Clear()
         Dim old As elveTec.Form1 = elveTec.My.MyProject.Forms.m_Form1
         If old IsNot Nothing Then
+            old.Close()
             old.Dispose()
             elveTec.My.MyProject.Forms.m_Form1 = Nothing
         End If
@@ -51,4 +52,21 @@ Friend Module TestSupport
             Thread.Sleep(5)
         Loop While sw.ElapsedMilliseconds < ms
     End Sub
+    ''' <summary>
+    ''' Starts the program with the given settings.dat line and the given part and protocol
+    ''' chosen from its menus.
+    ''' </summary>
+    Public Function StartWith(settings As String) As elveTec.Form1
+        FreshForm()
+        IO.File.WriteAllText(modSupport.SettingsFile.Replace("\", "/"), settings)
+        Return FreshForm()
+    End Function
+
+    ''' <summary>Starts on PCAN and connects to the given test bus.</summary>
+    Public Function Connect(bus As TestBus) As elveTec.Form1
+        Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
+        f.tsConnect.PerformClick()
+        Assert.True(modCAN.Connected)
+        Return f
+    End Function
 End Module
