@@ -144,12 +144,11 @@ Partial Public Class Form1
     Public CntOutLink8B As Boolean
 
     ''' <summary>
-    ''' Kp, Ki and AmpLimit are declared without bounds, so each stays Nothing until a ReDim or an
-    ''' array assignment. Indexing them or reading Length before that throws NullReferenceException.
-    ''' They are three separate arrays and nothing here ties their lengths together, so a loop over
-    ''' one must not assume the others are as long.
+    ''' Kp and Ki hold the 16 port gains, indexes 0 to 15. AmpLimit is declared without bounds and
+    ''' stays Nothing until DefaultMainForm30 sizes it. They are three separate arrays, so a loop
+    ''' over one must not assume the others are as long.
     ''' </summary>
-    Public Kp() As Double, Ki() As Double
+    Public Kp(15) As Double, Ki(15) As Double
     Public AmpLimit() As Double
     ''' <summary>
     ''' TransmissionRates is also Nothing until an array is assigned, with the same
