@@ -7,7 +7,8 @@ Partial Public Class Form1
     ''' of the port's command box from HardwareID and PortConfig. On some blocks it also sets the
     ''' counter controls or the cbDir visibility. It writes only what a matching case names. A
     ''' control whose block, mode or index has no case keeps the state an earlier call left, so the
-    ''' result depends on what came before. Minimum is never set here.
+    ''' result depends on what came before. Minimum is never set here. Last, it rebuilds the port
+    ''' buttons' captions with UpdateMainPortText.
     ''' </summary>
     Sub UpdatePortFields30()
 
@@ -2024,6 +2025,8 @@ Partial Public Class Form1
             End Select
 
         Next
+
+        UpdateMainPortText()
 
     End Sub
 

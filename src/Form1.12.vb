@@ -184,7 +184,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
         ' Hexadecimal changes only how the numbers are shown, not their values. Both fields switch
         ' together so they share one base.
         numDestSA.Hexadecimal = RadioButton1.Checked
