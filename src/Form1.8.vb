@@ -566,6 +566,19 @@ Partial Public Class Form1
         SetOpState(1)
     End Sub
 
+    ''' <summary>
+    ''' Configure. Under CANopen it starts Timer2's configuration sequence, and sequence 2 enables
+    ''' the button again at its end.
+    ''' </summary>
+    Private Sub btnConfigure_Click(sender As Object, e As EventArgs) Handles btnConfigure.Click
+        If HardwareType = BlockTypes.CANOpen Then
+            CO_Configure_1 = True
+            CO_ConfigState_1 = 1
+            CO_ConfigSubState_1 = 0
+            btnConfigure.Enabled = False
+        End If
+    End Sub
+
 #End Region
 
 #Region "Timer for Configure, Threshold, and PDO"
