@@ -625,4 +625,52 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' A port button sets its one port in diaPortConf. The port's label beside it, laid out by
+    ''' DefaultMainForm30, says Input or Output, as the bulk handler above groups the ports, and the
+    ''' dialog offers that bulk box's modes, with PWMi and its gains added for an output. OK stores
+    ''' the mode as the bulk handler does for the part and refreshes the port fields and captions.
+    ''' Cancel changes nothing.
+    ''' </summary>
+    Private Sub bCnfg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bCnfg1A.Click, bCnfg1B.Click, _
+        bCnfg2A.Click, bCnfg2B.Click, bCnfg3A.Click, bCnfg3B.Click, bCnfg4A.Click, bCnfg4B.Click, _
+        bCnfg5A.Click, bCnfg5B.Click, bCnfg6A.Click, bCnfg6B.Click, bCnfg7A.Click, bCnfg7B.Click, _
+        bCnfg8A.Click, bCnfg8B.Click
+
+        Dim b As Button = DirectCast(sender, Button)
+        ' Rows 1 to 8 of tblConfig hold ports 1 to 8, the A button in column 1 and the B button in
+        ' column 3, each with its label to its left. bCnfg3B (row 3, column 3) is port
+        ' (3 - 1) * 2 + 1 = 5, the PortConfig index UpdateMainPortText gives it.
+        Dim col As Integer = tblConfig.GetColumn(b)
+        Dim port As Integer = (tblConfig.GetRow(b) - 1) * 2 + col \ 2
+        Dim lbl As Control = tblConfig.GetControlFromPosition(col - 1, tblConfig.GetRow(b))
+        Dim cbBulk As ComboBox = If(lbl.Text.StartsWith("Input"), cbInMode, cbOutMode)
+
+        Using dlg As New diaPortConf
+            dlg.Text = lbl.Text
+            For Each m As Object In cbBulk.Items
+                dlg.cbMode.Items.Add(m)
+            Next
+            ' PWMi of the same enum as the box's items, OutModes or IDModes.
+            If cbBulk Is cbOutMode Then dlg.cbMode.Items.Add([Enum].Parse(cbBulk.Items(0).GetType(), "PWMi"))
+            dlg.cbMode.SelectedIndex = Math.Max(0, dlg.cbMode.Items.IndexOf([Enum].ToObject(cbBulk.Items(0).GetType(), PortConfig(port))))
+            dlg.numKp.Value = Kp(port)
+            dlg.numKi.Value = Ki(port)
+
+            If dlg.ShowDialog(Me) = DialogResult.OK Then
+                If HardwareID = IDModels.IDM366 Or HardwareID = IDModels.IDN8448 Then
+                    PortConfig(port) = CType([Enum].Parse(GetType(IDModes), dlg.cbMode.Text), IDModes)
+                Else
+                    PortConfig(port) = dlg.cbMode.SelectedIndex
+                End If
+                If dlg.numKp.Enabled Then
+                    Kp(port) = dlg.numKp.Value
+                    Ki(port) = dlg.numKi.Value
+                End If
+                UpdatePortFields30()
+            End If
+        End Using
+
+    End Sub
+
 End Class

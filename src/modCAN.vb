@@ -123,6 +123,12 @@ Public Module modCAN
 
     Public MSG_J939_FREQSTATUS() As Byte = {&H18, &HFF, &H1B, BlockBaseAddress}
     Public MSG_J939_FREQSTATUS_2() As Byte = {&H18, &HFF, &H1A, BlockBaseAddress}
+    ''' <summary>
+    ''' First data byte of Set Source Address, sent to the block's address as the destination of
+    ''' {&amp;H18, &amp;HEF, destination, ControllerAddress} with the new address in the second byte. It
+    ''' stands clear of the configuration commands 0x52 to 0x5B.
+    ''' </summary>
+    Public Const MSG_J939_SETSA As Byte = &H5C
 
     Private SendLBootload() As Byte = {&HFF, &HFF, &H1, &H69}
     Private LBootload_ON() As Byte = {&H43, &H0, &H0, &H2, &H0, &H0, &H0, &H42}

@@ -69,4 +69,9 @@ Friend Module TestSupport
         Assert.True(modCAN.Connected)
         Return f
     End Function
+
+    ''' <summary>Stops (True) or restarts (False) the dialog closer, for a test that answers a dialog itself.</summary>
+    Public Sub HoldCloser(hold As Boolean)
+        closer.Enabled = Not hold
+    End Sub
 End Module
