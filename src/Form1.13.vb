@@ -504,6 +504,30 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' OK stores and saves the dialog's values and applies them as Form1_Load does. While connected,
+    ''' the device and bit rate apply at the next connect.
+    ''' </summary>
+    Private Sub tsSettings_Click(sender As Object, e As EventArgs) Handles tsSettings.Click
+        If diaSettings.ShowDialog() <> DialogResult.OK Then Exit Sub
+        MyCanDevice = diaSettings.cbDevice.SelectedIndex
+        MyBitRate = diaSettings.cbBitRate.SelectedItem
+        MyComPort = CInt(diaSettings.nudComPort.Value)
+        IAmAnExpert = diaSettings.cbExpert.Checked
+        AdvancedMode = diaSettings.cbAdvanced.Checked
+        SaveMySettings()
+
+        AutoCOMPort = (MyComPort = 0)
+        ComPort = MyComPort
+        If Not Connected Then UsePCAN = (MyCanDevice <> 0)
+        Me.Text = Me.Text.Replace(" Advanced Mode", "")
+        If AdvancedMode Then Me.Text = Me.Text & " Advanced Mode"
+    End Sub
+
+    Private Sub tsConfigMod_Click(sender As Object, e As EventArgs) Handles tsConfigMod.Click
+        frmMonitor.Show()
+    End Sub
+
     Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles bntResetEEPROM.Click
         If Connected = True Then
             If (MsgBox("Are you sure you want to reset EEPROM?" & vbCrLf & "You may need to adjust the address offset to regain communication.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then

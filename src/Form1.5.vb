@@ -657,6 +657,8 @@ Partial Public Class Form1
             tsStatus.Text = TransferStatusMsg
         End If
         tsConnect.Text = "Connect"
+        ' A device chosen in Settings while connected applies from here on.
+        UsePCAN = (MyCanDevice <> 0)
     End Sub
 
     ''' <summary>
