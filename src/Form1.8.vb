@@ -549,8 +549,18 @@ Partial Public Class Form1
                         CO_Timeout = 40
                     End If
             End Select
+            HaltTxServer = False
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The CANOpen Parameters menu items do what the save and restore buttons of the same names do.
+    ''' </summary>
+    Private Sub CANopenParametersMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllToolStripMenuItem.Click, CommuncationToolStripMenuItem.Click, ApplicationToolStripMenuItem.Click, AllToolStripMenuItem1.Click, CommuncationToolStripMenuItem1.Click, ApplicationToolStripMenuItem1.Click
+        Dim Items() As ToolStripItem = {AllToolStripMenuItem, CommuncationToolStripMenuItem, ApplicationToolStripMenuItem, AllToolStripMenuItem1, CommuncationToolStripMenuItem1, ApplicationToolStripMenuItem1}
+        Dim Buttons() As Button = {Button1, Button2, Button3, Button4, Button5, Button6}
+        ButtonX_Click(Buttons(Array.IndexOf(Items, sender)), e)
     End Sub
 #End Region
 
@@ -770,13 +780,15 @@ Partial Public Class Form1
             If btnConfigure.Enabled Then
                 If Connected Then
                     ' While connected and the Configure button is enabled, device info is
-                    ' requested every 21st tick, starting again from index 0x1008. The save and
-                    ' restore buttons reset this count so a poll does not follow right after them.
+                    ' requested every 21st tick, starting again from index 0x1008 and going on to
+                    ' 0x1009 and 0x100A. The save and restore buttons reset this count so a poll
+                    ' does not follow right after them.
                     If DeviceInfoTime >= 20 Then
                         DeviceInfoTime = 0
                         CO_Index = &H1008&
                         CO_DeviceName_No = 0
                         CO_InfoState = 1
+                        Getallinfo = True
                         CANopen_GetDeviceInfo()
                     Else
                         DeviceInfoTime += 1

@@ -179,6 +179,7 @@ Partial Module modCANopen
 			msg(7) = &H0
 			
 			Call TxRS232(hdr, msg, False, False, 2)
+			HaltTxServer = False
 		End If
 		
 		
@@ -232,6 +233,7 @@ Partial Module modCANopen
 			message(7) = &H0
 			
 			Call TxRS232(hdr, message, False, True, 8)
+			HaltTxServer = False
 			
 			CO_Index = Index
 		End If
@@ -365,6 +367,7 @@ Partial Module modCANopen
 			message(7) = Data(7)
 			
 			Call TxRS232(hdr, message, False, True, num)
+			HaltTxServer = False
 		End If
 		
 		

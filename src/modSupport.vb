@@ -505,6 +505,7 @@ Module modSupport
                         End If
                 End Select
                 TxRS232(ID, Data, False, True, 8)
+                HaltTxServer = False
                 CO_TimeoutEN = True
                 ' This is counted down once per TimedEvent tick. Reaching 0 only disarms the
                 ' timeout and does not resend anything.
