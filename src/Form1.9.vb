@@ -80,6 +80,67 @@ Partial Public Class Form1
 
 #End Region
 
+#Region "Live display"
+
+    ''' <summary>
+    ''' The live display, every tick: TimedEvent, the decoders of the protocol in use, the chosen
+    ''' part's Update_ routine (Update_OFFLINE while disconnected, or once a J1939 or DP Logic block
+    ''' has let NodeTimeout run out), then the results onto the controls of the same names.
+    ''' </summary>
+    Private Sub tmrUpdate_Tick(sender As Object, e As EventArgs) Handles tmrUpdate.Tick
+        TimedEvent()
+        Select Case HardwareType
+            Case BlockTypes.J1939, BlockTypes.DPLogic
+                Process_MSG_J939_STATUS() : Process_MSG_J939_DIGIN()
+                Process_MSG_J1939_AD2() : Process_MSG_J1939_AD3() : Process_MSG_J1939_AD4() : Process_MSG_J1939_AD5()
+                Process_MSG_J1939_FREQSTATUS() : Process_MSG_J1939_FREQSTATUS_2()
+                Process_MSG_J939_DPLF1() : Process_MSG_J939_DPLF2()
+                Process_MSG_J939_DPLT1() : Process_MSG_J939_DPLT2() : Process_MSG_J939_DPLT3()
+            Case BlockTypes.CANOpen
+                Process_MSG_CANOPEN_TPDO1() : Process_MSG_CANOPEN_TPDO2() : Process_MSG_CANOPEN_TPDO3() : Process_MSG_CANOPEN_TPDO4()
+                Process_MSG_CANOPEN_TPDO5() : Process_MSG_CANOPEN_TPDO6() : Process_MSG_CANOPEN_TPDO7() : Process_MSG_CANOPEN_TPDO8()
+                Process_MSG_CANOPEN_TPDO9() : Process_MSG_CANOPEN_TPDO10() : Process_MSG_CANOPEN_TPDO11()
+        End Select
+
+        If Not Connected Or (HardwareType <> BlockTypes.CANOpen And NodeTimeout = 0) Then
+            Update_OFFLINE()
+        Else
+            Select Case HardwareID
+                Case ID_34044_1 : Update_34044_201()
+                Case ID_34044_2 : Update_34044_202()
+                Case ID_34044_3 : Update_34044_203()
+                Case ID_34044_4 : Update_34044_204()
+                Case ID_34044_5 : Update_34044_205()
+                Case ID_34044_7 : Update_34044_207()
+                Case ID_40044_1 : Update_40044_201()
+                Case ID_40044_2 : Update_40044_202()
+                Case ID_40044_5 : Update_40044_205()
+                Case ID_40010_1 : Update_40010_201()
+            End Select
+        End If
+
+        ' Each result goes to the control of its name: slot i of sPortValue and sPortStatus to port
+        ' i \ 2 + 1 (A for even i, B for odd), ui_X to X and ui_lblDPLF1_dN to lblDPLFdN.
+        Dim results As New Dictionary(Of String, Object)
+        For i As Integer = 0 To 15
+            results("lblValue" & (i \ 2 + 1) & "AB"(i Mod 2)) = sPortValue(i)
+            results("lblStat" & (i \ 2 + 1) & "AB"(i Mod 2)) = sPortStatus(i)
+        Next
+        For Each result As Reflection.FieldInfo In GetType(modProcessUI).GetFields()
+            If result.Name.StartsWith("ui_") Then results(result.Name.Substring(3).Replace("DPLF1_d", "DPLFd")) = result.GetValue(Nothing)
+        Next
+        For Each result As KeyValuePair(Of String, Object) In results
+            Dim target As Reflection.PropertyInfo = GetType(Form1).GetProperty(result.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If target Is Nothing Then Continue For ' a result with no control is left
+            Dim found As Control = target.GetValue(Me)
+            If TypeOf found Is CheckBox Then CType(found, CheckBox).Checked = CBool(result.Value) Else found.Text = CStr(result.Value)
+        Next
+        btnConfigure.BackColor = ui_btnConfigure_BackColor
+        If ClickedCANOpenButton IsNot Nothing Then ClickedCANOpenButton.BackColor = ui_btnSaveRestore_BackColor
+    End Sub
+
+#End Region
+
 
     ''' <summary>
     ''' Works out the on/off command for one group of four outputs. Ports is the group index, 0 to
