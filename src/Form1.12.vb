@@ -119,8 +119,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' All five counter 7 controls share this handler. A send happens only while Me.Focused is
-    ''' true, and a change made while it is false sends nothing here.
+    ''' All five counter 7 controls share this handler. A send happens only while the changed
+    ''' control has the focus, so a change made by code sends nothing here.
     ''' </summary>
     Private Sub cbCnt7A_Changed(sender As Object, e As EventArgs) Handles _
         nmCnt7ASetPoint.ValueChanged, _
@@ -129,7 +129,7 @@ Partial Public Class Form1
         cbCnt7AOutput.CheckedChanged, _
         cbCnt7AOn.CheckedChanged
 
-        If Me.Focused Then
+        If sender.Focused Then
             SendCounterCnfg()
         End If
     End Sub
@@ -139,7 +139,7 @@ Partial Public Class Form1
                    cbCnt8AOverFlow.CheckedChanged, _
                    cbCnt8AOutput.CheckedChanged, _
                    cbCnt8AOn.CheckedChanged
-        If Me.Focused Then
+        If sender.Focused Then
             SendCounterCnfg()
         End If
     End Sub

@@ -131,26 +131,14 @@ Partial Public Class Form1
         Return -1
     End Function
 
-    Sub ExportConfigMessages()
-
-        Dim dlg As New SaveFileDialog
-        Dim fsWriter As StreamWriter
-        ' Nine slots, msgtemp(0) to msgtemp(8); slots a hardware type does not fill keep Data(0) =
-        ' 0 and are skipped when writing.
+    ''' <summary>
+    ''' Builds the configuration messages 0x52 to 0x5A from the form, as Configure sends them and
+    ''' ExportConfigMessages writes them. Nine slots, msgtemp(0) to msgtemp(8); slots a hardware
+    ''' type does not fill keep Data(0) = 0.
+    ''' </summary>
+    Function BuildConfigMessages() As CAN_Record()
         Dim msgtemp(8) As CAN_Record
-        Dim idx As Integer
         Dim Data() As Byte
-
-        dlg.Title = "Export elveTec Configuration"
-        dlg.Filter = "Text Files|*.txt"
-        ' The block name from tsBlock is used as the default file name prefix.
-        dlg.FileName = tsBlock.Text & "-Configuration.txt"
-
-        If dlg.ShowDialog() <> DialogResult.OK OrElse dlg.FileName = "" Then
-            Exit Sub
-        End If
-
-        fsWriter = New StreamWriter(dlg.OpenFile())
 
         ' Every slot shares the same ID bytes and gets a zeroed 8-byte payload, so a zero first
         ' byte marks an unused slot.
@@ -378,6 +366,30 @@ Partial Public Class Form1
                 Array.Copy(Data, msgtemp(6).Data, Data.Length)
         End Select
 
+        Return msgtemp
+    End Function
+
+    Sub ExportConfigMessages()
+
+        Dim dlg As New SaveFileDialog
+        Dim fsWriter As StreamWriter
+        ' The nine slots BuildConfigMessages fills; slots a hardware type does not fill keep
+        ' Data(0) = 0 and are skipped when writing.
+        Dim msgtemp() As CAN_Record
+        Dim idx As Integer
+
+        dlg.Title = "Export elveTec Configuration"
+        dlg.Filter = "Text Files|*.txt"
+        ' The block name from tsBlock is used as the default file name prefix.
+        dlg.FileName = tsBlock.Text & "-Configuration.txt"
+
+        If dlg.ShowDialog() <> DialogResult.OK OrElse dlg.FileName = "" Then
+            Exit Sub
+        End If
+
+        fsWriter = New StreamWriter(dlg.OpenFile())
+
+        msgtemp = BuildConfigMessages()
 
         ' Numbering runs on from the built messages into CAN_Records and restarts for the
         ' hexadecimal section, so both sections number the same messages alike.

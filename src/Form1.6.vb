@@ -107,11 +107,6 @@ Partial Public Class Form1
         'AUX IO 1, PWM 1 or PWM 2
         ReDim OutputCtrlData(4)
 
-        Instance = CheckIfCANRecordExists("OutputControl")
-        If Instance <> -1 Then
-            Console.WriteLine()
-        End If
-
         ' Port 1A uses PortConfig(0). Its direction checkboxes route here as well, because on
         ' layouts that carry direction, the direction bits share the high byte of the A value.
         If (sender Is Me.nmCmd1A) Or (sender Is Me.cbDir1A) Or (sender Is Me.cbDir1B) Then

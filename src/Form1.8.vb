@@ -568,7 +568,9 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Configure. Under CANopen it starts Timer2's configuration sequence, and sequence 2 enables
-    ''' the button again at its end.
+    ''' the button again at its end. Under J1939 and DP Logic it creates the output records and
+    ''' sends the configuration messages: 40010-01 one at a time on the block's replies (Timer2),
+    ''' other parts all at once.
     ''' </summary>
     Private Sub btnConfigure_Click(sender As Object, e As EventArgs) Handles btnConfigure.Click
         If HardwareType = BlockTypes.CANOpen Then
@@ -576,6 +578,82 @@ Partial Public Class Form1
             CO_ConfigState_1 = 1
             CO_ConfigSubState_1 = 0
             btnConfigure.Enabled = False
+        Else
+            CreateOutputRecords()
+            ConfigFrames = BuildConfigMessages()
+            If HardwareID = ID_40010_1 Then
+                CnfgState_ID_40010_1 = 0
+                SendingConfig = True
+                SendConfigStep_ID_40010_1()
+            Else
+                For Each Message In ConfigFrames
+                    If Message.Data(0) <> 0 Then SendConfigFrame(Message)
+                Next
+            End If
+        End If
+    End Sub
+
+    ''' <summary>The configuration messages of the last J1939 or DP Logic Configure.</summary>
+    Private ConfigFrames() As CAN_Record
+    ''' <summary>
+    ''' 40010-01: CnfgState_ID_40010_1 when its last configuration message went out, or -1 when
+    ''' no sequence runs.
+    ''' </summary>
+    Private ConfigWaitState As Integer = -1
+
+    ''' <summary>Sends one configuration message, first making it the one the reply check expects.</summary>
+    Private Sub SendConfigFrame(ByVal Message As CAN_Record)
+        CnfgDataOut = Message.Data
+        SendingConfig = True
+        TxRS232(New Byte() {Message.CAN_ID_0, Message.CAN_ID_1, Message.CAN_ID_2, Message.CAN_ID_3}, Message.Data, False)
+    End Sub
+
+    ''' <summary>
+    ''' Sends the next 40010-01 configuration message in the order its replies advance
+    ''' CnfgState_ID_40010_1 (0x53 to 1, 0x54 to 2, 0x55 to 3, 0x5B to 4, 0x52 to 5), from the
+    ''' current state on and skipping messages this part does not build. With none left the
+    ''' sequence ends.
+    ''' </summary>
+    Private Sub SendConfigStep_ID_40010_1()
+        Dim Order() As Byte = {&H53, &H54, &H55, &H5B, &H52}
+        For s As Integer = CnfgState_ID_40010_1 To Order.Length - 1
+            For Each Message In ConfigFrames
+                If Message.Data(0) = Order(s) Then
+                    ConfigWaitState = CnfgState_ID_40010_1
+                    SendConfigFrame(Message)
+                    Exit Sub
+                End If
+            Next
+        Next
+        ConfigWaitState = -1
+        SendingConfig = False
+    End Sub
+
+    ''' <summary>
+    ''' Creates, with no output set, the output records the part's UpdateOutput blocks write, unless
+    ''' an earlier Configure already did. TransmitTask sends them from then on.
+    ''' </summary>
+    Private Sub CreateOutputRecords()
+        CreateOutputRecord(MSG_J939_CTRL, MSG_J1939_CTRL_ID)
+        Select Case HardwareID
+            Case 1, 4, 7
+                CreateOutputRecord(MSG_J939_PWM1, MSG_J1939_PWM1_ID)
+                CreateOutputRecord(MSG_J939_PWM2, MSG_J1939_PWM2_ID)
+            Case 3
+                CreateOutputRecord(MSG_J939_PWM1, MSG_J1939_PWM1_ID)
+                CreateOutputRecord(MSG_J939_PWM2, MSG_J1939_PWM2_ID)
+                CreateOutputRecord(MSG_J939_PWM3, MSG_J1939_PWM3_ID)
+                CreateOutputRecord(MSG_J939_PWM4, MSG_J1939_PWM4_ID)
+            Case 41
+                CreateOutputRecord(MSG_J939_PWM1_AUXIO6, MSG_J1939_PWM2_AUXIO6_ID)
+            Case 81
+                CreateOutputRecord(MSG_J939_PWM1_AUXIO7, MSG_J1939_PWM1_AUXIO7_ID)
+        End Select
+    End Sub
+
+    Private Sub CreateOutputRecord(ByVal id() As Byte, ByVal recName As String)
+        If CheckIfCANRecordExists(recName) = -1 Then
+            CreateCANRecord(New Byte() {id(0), id(1), id(2) + AddressOffset, id(3)}, New Byte(7) {}, AddressOffset, recName)
         End If
     End Sub
 
@@ -795,6 +873,16 @@ Partial Public Class Form1
 
         End If
 
+        ' 40010-01 configuration: the next message goes out once the reply check has moved
+        ' CnfgState_ID_40010_1 on. A mismatching reply clears SendingConfig, which stops it.
+        If ConfigWaitState <> -1 Then
+            If Not SendingConfig Then
+                ConfigWaitState = -1
+            ElseIf CnfgState_ID_40010_1 <> ConfigWaitState Then
+                SendConfigStep_ID_40010_1()
+            End If
+        End If
+
     End Sub
 #End Region
 #Region "NodeID OTA Change"
@@ -827,6 +915,13 @@ Partial Public Class Form1
         MSG_J939_AD5 = {&H18, &HFF, &H19, BlockBaseAddress}
         MSG_J939_FREQSTATUS_2 = {&H18, &HFF, &H1A, BlockBaseAddress}
         MSG_J939_FREQSTATUS = {&H18, &HFF, &H1B, BlockBaseAddress}
+        MSG_J939_CTRL = {&H18, &HA0, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM1 = {&H18, &HA1, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM2 = {&H18, &HA2, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM3 = {&H18, &HA3, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM4 = {&H18, &HA4, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM1_AUXIO7 = {&H18, &HA5, BlockBaseAddress, ControllerAddress}
+        MSG_J939_PWM1_AUXIO6 = {&H18, &HA6, BlockBaseAddress, ControllerAddress}
 
     End Sub
 #End Region

@@ -124,6 +124,16 @@ Public Module modCAN
     Public MSG_J939_FREQSTATUS() As Byte = {&H18, &HFF, &H1B, BlockBaseAddress}
     Public MSG_J939_FREQSTATUS_2() As Byte = {&H18, &HFF, &H1A, BlockBaseAddress}
 
+    ' Output records (MSG_J1939_*_ID) from the controller to the block: priority 6, PDU1 PGNs
+    ' 0xA000 to 0xA600 with the block as destination; Configure adds AddressOffset to byte 2.
+    Public MSG_J939_CTRL() As Byte = {&H18, &HA0, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM1() As Byte = {&H18, &HA1, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM2() As Byte = {&H18, &HA2, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM3() As Byte = {&H18, &HA3, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM4() As Byte = {&H18, &HA4, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM1_AUXIO7() As Byte = {&H18, &HA5, BlockBaseAddress, ControllerAddress}
+    Public MSG_J939_PWM1_AUXIO6() As Byte = {&H18, &HA6, BlockBaseAddress, ControllerAddress}
+
     Private SendLBootload() As Byte = {&HFF, &HFF, &H1, &H69}
     Private LBootload_ON() As Byte = {&H43, &H0, &H0, &H2, &H0, &H0, &H0, &H42}
     Private StopLBootload() As Byte = {&HFF, &HFF, &H2, &H69}

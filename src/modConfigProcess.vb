@@ -7,7 +7,7 @@ Module modConfigProcess
     Public Function ShowConfigError(ByVal Tx() As Byte, ByVal Rx() As Byte, _
                                     ByRef OutString As String) As Boolean
         Dim ConfigResults As String = ""
-        Dim ConfigSendOK As Boolean = False
+        Dim ConfigSendOK As Boolean = True
         Dim i As Integer
 
         ' Byte 0 is never compared, but it still appears in the table. Tx and Rx must each hold at
