@@ -583,7 +583,6 @@ Partial Public Class Form1
             ConfigFrames = BuildConfigMessages()
             If HardwareID = ID_40010_1 Then
                 CnfgState_ID_40010_1 = 0
-                SendingConfig = True
                 SendConfigStep_ID_40010_1()
             Else
                 For Each Message In ConfigFrames
