@@ -10,8 +10,8 @@ Friend Class TestBus
 
     Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
     Private client As TcpClient
-    Private reader As StreamReader
     Private writer As StreamWriter
+    Private ReadOnly incoming As New Concurrent.ConcurrentQueue(Of String)
     Public ReadOnly Received As New List(Of String)
 
     Public Sub New()
@@ -30,7 +30,20 @@ Friend Class TestBus
     Private Sub Accept()
         If client IsNot Nothing Then Exit Sub
         client = listener.AcceptTcpClient()
-        reader = New StreamReader(client.GetStream())
+        Dim reader As New StreamReader(client.GetStream())
+        Dim readLines As New Threading.Thread(
+            Sub()
+                Try
+                    Dim line As String = reader.ReadLine()
+                    While line IsNot Nothing
+                        incoming.Enqueue(line)
+                        line = reader.ReadLine()
+                    End While
+                Catch ex As IOException
+                Catch ex As ObjectDisposedException
+                End Try
+            End Sub) With {.IsBackground = True}
+        readLines.Start()
         writer = New StreamWriter(client.GetStream()) With {.AutoFlush = True, .NewLine = vbLf}
     End Sub
 
@@ -44,8 +57,9 @@ Friend Class TestBus
         Accept()
         Dim sw As Stopwatch = Stopwatch.StartNew()
         Do
-            While client.Available > 0
-                Received.Add(reader.ReadLine())
+            Dim line As String = Nothing
+            While incoming.TryDequeue(line)
+                Received.Add(line)
             End While
             Dim hit As String = Received.FirstOrDefault(Function(l) l.StartsWith(prefix))
             If hit IsNot Nothing Then
