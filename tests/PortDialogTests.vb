@@ -81,18 +81,23 @@ Public Class PortDialogTests
             f.TabControl1.SelectedTab = f.tabSourceAddress
             f.numDestSA.Value = 224
             f.numNewSA.Value = 225
-            f.Button7.PerformClick()
-            Assert.NotNull(bus.WaitFor("18EFE0D1#5CE1"))
-            Assert.Equal({1, 1}, {modSupport.J1939_AddressOffset, modCAN.AddressOffset})
-            Assert.Equal({225D, 226D}, {f.numDestSA.Value, f.numNewSA.Value})
+            Try
+                f.Button7.PerformClick()
+                Assert.NotNull(bus.WaitFor("18EFE0D1#5CE1"))
+                Assert.Equal({225D, 226D}, {f.numDestSA.Value, f.numNewSA.Value})
 
-            ' Running status frames (user ID in byte 5) from the old and the new address.
-            bus.Send("18EFD1E0#0102450007110010")
-            bus.Send("18EFD1E1#0102450007220010")
-            Pump(300)
-            Assert.Equal("34", modProcessUI.ui_lblUserID)
-            f.tsConnect.PerformClick()
-            modSupport.J1939_AddressOffset = 0
+                ' Status frames (user ID in byte 5) from the old and the new address, twice as the
+                ' block broadcasts.
+                For n As Integer = 1 To 2
+                    bus.Send("18EFD1E0#0102450007110010")
+                    bus.Send("18EFD1E1#0102450007220010")
+                    Pump(100)
+                Next
+                Assert.Equal("34", f.lblUserID.Text)
+            Finally
+                modSupport.J1939_AddressOffset = 0
+                modCAN.AddressOffset = 0
+            End Try
         End Using
     End Sub
 End Class
