@@ -13,7 +13,7 @@ Script lines (blank lines and lines starting with # are comments):
     stop ID                 stop the periodic frame with that ID
     wait MS                 pause the script
     echo / noecho           answer (default) or ignore J1939 configuration commands 0x52..0x5B
-    sdo INDEX:SUB VALUE     object for the SDO server, e.g. sdo 1008:00 "34044_1_200",
+    sdo INDEX:SUB VALUE     object for the SDO server, e.g. sdo 1008:00 "34044_1_200\\0",
                             sdo 1017:00 0x03E8 (width from the digits), sdo 2000:01 5
     node N                  answer SDO only for node N (may repeat); without it, every node
 """
@@ -119,7 +119,8 @@ def received(line):
 def parse_value(text):
     text = text.strip()
     if text.startswith('"'):
-        return text[1:text.index('"', 1)].encode('latin-1')
+        # Backslash escapes such as \0 (a NUL byte) are read as in Python strings.
+        return text[1:text.index('"', 1)].encode('latin-1').decode('unicode_escape').encode('latin-1')
     if text.lower().startswith('0x'):
         digits = text[2:]
         width = next(w for w in (1, 2, 4, 8) if w * 2 >= len(digits))
