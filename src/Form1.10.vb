@@ -935,8 +935,7 @@ Partial Public Class Form1
 				numTxAD4.Enabled = False
 				numTxAD5.Enabled = False
 				
-				' Only the controls change here. TransmissionRates still holds 5 for every
-				' channel, so the array and the displayed values differ for this model. Both 50
+				' TransmissionRates follows the controls through numTx_ValueChanged. Both 50
 				' and 0 must lie within each NumericUpDown's Minimum and Maximum, or setting Value
 				' throws ArgumentOutOfRangeException.
 				numTxDIGIN.Value = 50
@@ -1033,8 +1032,7 @@ Partial Public Class Form1
 				numTxAD4.Enabled = False
 				numTxAD5.Enabled = False
 				
-				' Same override as the 5072LM branch. The controls show 50 and 0 while
-				' TransmissionRates keeps 5 for each channel. The values must lie within each
+				' Same override as the 5072LM branch. The values must lie within each
 				' control's Minimum and Maximum.
 				numTxDIGIN.Value = 50
 				numTxAD2.Value = 0

@@ -159,18 +159,22 @@ Partial Public Class Form1
                 ' loads nothing and still returns True.
                 Select Case Path.GetExtension(FilePath)
                     Case ".xdbcfg"
-                        HardwareType = BlockTypes.J1939
-                        SwitchBlockHardwareType()
                         ' ReadXDBCNG catches and reports its own errors, so a bad .xdbcfg file
-                        ' still leads to True here.
+                        ' still leads to True here. It lays the form out for the file's part
+                        ' before it applies the file's values.
                         Me.ReadXDBCNG(FilePath)
+                        UpdatePortFields30()
+                        UpdateMainPortText()
                     Case ".dcf"
                         'This will happen after the file is read. But just in case
                         HardwareType = BlockTypes.CANOpen
                         SwitchBlockHardwareType()
                         Call ReadDCF(FilePath)
+                        Call LoadCANopenSettings()
                         Call CANopenEnable(True)
                         Call CANopenUpdateTab()
+                        UpdatePortFields30()
+                        UpdateMainPortText()
                 End Select
             Else
                 Return False
@@ -183,6 +187,41 @@ Partial Public Class Form1
         Return True
 
     End Function
+
+    Private Sub OpenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem1.Click
+        LoadConfigFile()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
+        If HardwareType = BlockTypes.CANOpen Then
+            ExportDCF()
+        Else
+            SaveXDBCNG()
+        End If
+    End Sub
+
+    Private Sub ExportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToolStripMenuItem.Click
+        ExportConfigMessages()
+    End Sub
+
+    ''' <summary>
+    ''' Closing the form disconnects first, in Form1_FormClosing.
+    ''' </summary>
+    Private Sub ExitToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem1.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The boxes show the periods x10, so 50 keeps a rate of 5 periods in TransmissionRates.
+    ''' </summary>
+    Private Sub numTx_ValueChanged(sender As Object, e As EventArgs) Handles numTxDIGIN.ValueChanged, numTxAD2.ValueChanged, numTxAD3.ValueChanged, numTxAD4.ValueChanged, numTxAD5.ValueChanged
+        If TransmissionRates Is Nothing Then Exit Sub
+        TransmissionRates(0) = numTxDIGIN.Value / 10
+        TransmissionRates(1) = numTxAD2.Value / 10
+        TransmissionRates(2) = numTxAD3.Value / 10
+        TransmissionRates(3) = numTxAD4.Value / 10
+        TransmissionRates(4) = numTxAD5.Value / 10
+    End Sub
 
     Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
         ' Hexadecimal changes only how the numbers are shown, not their values. Both fields switch
@@ -276,7 +315,7 @@ Partial Public Class Form1
 
                                 ' These calls run before any file value is applied, so the
                                 ' assignments below win on every control they also touch.
-                                Call DefaultMainForm30(HardwareID)
+                                Call SwitchBlockHardwareType()
                                 Call SetupHardwareByID(HardwareID)
                                 Call CANopenEnable(False)
                                 cbSaveConfig.Checked = CBool(readText(2))
@@ -370,7 +409,7 @@ Partial Public Class Form1
                                 End Select
                                 HardwareType = BlockTypes.J1939
 
-                                Call DefaultMainForm30(HardwareID)
+                                Call SwitchBlockHardwareType()
                                 Call SetupHardwareByID(HardwareID)
                                 Call CANopenEnable(False)
                                 cbSaveConfig.Checked = CBool(readText(2))

@@ -101,7 +101,7 @@ Partial Module modCANopen
         ' Both calls get HardwareID after the order code is read but before any parameter is
         ' copied. At this point CANopen_Records hold only the zeroed SubIndex arrays and whatever
         ' Index text they had before.
-        Form1.DefaultMainForm30(HardwareID)
+        Form1.SwitchBlockHardwareType()
         Form1.SetupHardwareByID(HardwareID)
 
         '*************************************************************************************
