@@ -861,7 +861,6 @@ Partial Class Form1
         Me.tb40010.Name = "tb40010"
         Me.tb40010.Size = New System.Drawing.Size(104, 22)
         Me.tb40010.Text = "40010"
-        Me.tb40010.Visible = False
         '
         'tsParttype
         '
