@@ -645,14 +645,13 @@ Partial Public Class Form1
     Private Sub CreateOutputRecords()
         CreateOutputRecord(MSG_J939_CTRL, MSG_J1939_CTRL_ID)
         Select Case HardwareID
-            Case 1, 4, 7
+            Case 1, 3, 4, 7
                 CreateOutputRecord(MSG_J939_PWM1, MSG_J1939_PWM1_ID)
                 CreateOutputRecord(MSG_J939_PWM2, MSG_J1939_PWM2_ID)
-            Case 3
-                CreateOutputRecord(MSG_J939_PWM1, MSG_J1939_PWM1_ID)
-                CreateOutputRecord(MSG_J939_PWM2, MSG_J1939_PWM2_ID)
-                CreateOutputRecord(MSG_J939_PWM3, MSG_J1939_PWM3_ID)
-                CreateOutputRecord(MSG_J939_PWM4, MSG_J1939_PWM4_ID)
+                If HardwareID = 3 Then
+                    CreateOutputRecord(MSG_J939_PWM3, MSG_J1939_PWM3_ID)
+                    CreateOutputRecord(MSG_J939_PWM4, MSG_J1939_PWM4_ID)
+                End If
             Case 41
                 CreateOutputRecord(MSG_J939_PWM1_AUXIO6, MSG_J1939_PWM2_AUXIO6_ID)
             Case 81

@@ -83,12 +83,21 @@ Partial Public Class Form1
         For Each flag As Reflection.FieldInfo In GetType(ui_update).GetFields()
             Dim parts() As String = flag.Name.Split("_"c)
             If parts.Length <> 2 Then Continue For
-            Dim found() As Control = Me.Controls.Find(parts(0), True)
-            If found.Length = 0 Then Continue For
-            If parts(1) = "Visible" Then found(0).Visible = CBool(flag.GetValue(Nothing))
-            If parts(1) = "Enabled" Then found(0).Enabled = CBool(flag.GetValue(Nothing))
+            Dim found As Control = ControlNamed(parts(0))
+            If found Is Nothing Then Continue For
+            If parts(1) = "Visible" Then found.Visible = CBool(flag.GetValue(Nothing))
+            If parts(1) = "Enabled" Then found.Enabled = CBool(flag.GetValue(Nothing))
         Next
     End Sub
+
+    ''' <summary>
+    ''' The form's control of that name, or Nothing. It reads the control's own property, which is
+    ''' far quicker under Mono than searching the control tree.
+    ''' </summary>
+    Private Function ControlNamed(name As String) As Control
+        Dim target As Reflection.PropertyInfo = GetType(Form1).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(target Is Nothing, Nothing, TryCast(target.GetValue(Me), Control))
+    End Function
 
 #End Region
 
@@ -142,9 +151,8 @@ Partial Public Class Form1
             If result.Name.StartsWith("ui_") Then results(result.Name.Substring(3).Replace("DPLF1_d", "DPLFd")) = result.GetValue(Nothing)
         Next
         For Each result As KeyValuePair(Of String, Object) In results
-            Dim target As Reflection.PropertyInfo = GetType(Form1).GetProperty(result.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If target Is Nothing Then Continue For ' a result with no control is left
-            Dim found As Control = target.GetValue(Me)
+            Dim found As Control = ControlNamed(result.Key)
+            If found Is Nothing Then Continue For ' a result with no control is left
             If TypeOf found Is CheckBox Then CType(found, CheckBox).Checked = CBool(result.Value) Else found.Text = CStr(result.Value)
         Next
         btnConfigure.BackColor = ui_btnConfigure_BackColor

@@ -1,11 +1,5 @@
 Public Class ConfigureTests
 
-    ''' <summary>Picks a part from the elveTec PN menu, as a click on its item does.</summary>
-    Private Sub Pick(f As elveTec.Form1, part As String)
-        Dim menus() As ToolStripMenuItem = {f.tb34044, f.tb40044, f.tb40010}
-        menus.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).Single(Function(i) i.Text = part).PerformClick()
-    End Sub
-
     ''' <summary>Chooses the bulk output mode as the user does, with the box focused.</summary>
     Private Sub ChooseOutMode(f As elveTec.Form1, index As Integer)
         f.Activate()

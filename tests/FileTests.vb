@@ -49,12 +49,6 @@ Public Class FileTests
         End If
     End Sub
 
-    ''' <summary>Picks a part from the elveTec PN menu, then a protocol from the Type menu.</summary>
-    Private Shared Sub Pick(menu As ToolStripMenuItem, part As String, protocol As ToolStripMenuItem)
-        menu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = part).PerformClick()
-        protocol.PerformClick()
-    End Sub
-
     Private Shared Function TempFile(extension As String) As String
         Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
     End Function
@@ -63,7 +57,7 @@ Public Class FileTests
     Public Sub J1939ConfigurationSavedThenOpenedOnAFreshFormComesBack()
         Dim file As String = TempFile(".xdbcfg")
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
-        Pick(f.tb34044, "34044-1", f.tsJ1939)
+        Pick(f, "34044-1", f.tsJ1939)
         f.cbOutMode.SelectedIndex = 2
         f.cbInMode.SelectedIndex = 1
         modSupport.PortConfig(0) = 4
@@ -78,7 +72,7 @@ Public Class FileTests
         Assert.Equal({"3", "5", "5", "12", "5"}, saved.Skip(63).Take(5).ToArray())
 
         f = FreshForm()
-        Pick(f.tb34044, "34044-2", f.tsJ1939)
+        Pick(f, "34044-2", f.tsJ1939)
         ClickWithFiles(f.OpenToolStripMenuItem1, file)
 
         Assert.Equal(1, modSupport.HardwareID)
@@ -106,7 +100,7 @@ Public Class FileTests
             "[1017]", "PDOMapping=0", "[2000]", "PDOMapping=0", "[2000sub2]", "PDOMapping=0", "[2000sub3]", "PDOMapping=0",
             "[2000sub5]", "PDOMapping=0", "[2001]", "PDOMapping=0", "[2001sub1]", "PDOMapping=0", "[3000]", "PDOMapping=0"})
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
-        Pick(f.tb34044, "34044-1", f.tsCANopen)
+        Pick(f, "34044-1", f.tsCANopen)
         f.numHeartbeat.Value = 500
         f.cb24v.Checked = True
         f.cbOutMode.SelectedIndex = 1
@@ -117,7 +111,7 @@ Public Class FileTests
         Assert.Contains("ParameterValue=500", IO.File.ReadAllLines(dcf))
 
         f = FreshForm()
-        Pick(f.tb34044, "34044-2", f.tsJ1939)
+        Pick(f, "34044-2", f.tsJ1939)
         ClickWithFiles(f.OpenToolStripMenuItem1, dcf)
 
         Assert.Equal(1, modSupport.HardwareID)
@@ -137,7 +131,7 @@ Public Class FileTests
     <Fact>
     Public Sub XdbcfgOfAnUnsupportedRevisionIsReportedAndChangesNothing()
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
-        Pick(f.tb34044, "34044-1", f.tsJ1939)
+        Pick(f, "34044-1", f.tsJ1939)
         f.cbOutMode.SelectedIndex = 2
         f.numUserID.Value = 9
         f.numTxDIGIN.Value = 30
@@ -158,7 +152,7 @@ Public Class FileTests
     Public Sub ExportListsTheConfigurationFrames()
         Dim file As String = TempFile(".txt")
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
-        Pick(f.tb34044, "34044-1", f.tsJ1939)
+        Pick(f, "34044-1", f.tsJ1939)
         f.numUserID.Value = 42
         ClickWithFiles(f.ExportToolStripMenuItem, file)
         Dim hex() As String = IO.File.ReadAllLines(file).SkipWhile(Function(l) l <> "Hexadecimal:").ToArray()

@@ -1,13 +1,5 @@
 Public Class LayoutTests
 
-    ''' <summary>Picks a part from the elveTec PN menu, as a click on its item does.</summary>
-    Private Sub Pick(f As elveTec.Form1, part As String)
-        Dim menus() As ToolStripMenuItem = {f.tb34044, f.tb40044, f.tb40010}
-        Dim menu As ToolStripMenuItem = menus.Single(Function(m) m.DropDownItems.Cast(Of ToolStripItem).Any(Function(i) i.Text = part))
-        Assert.True(menu.Available, part & " is offered in the elveTec PN menu")
-        menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = part).PerformClick()
-    End Sub
-
     ''' <summary>The tabs after the three that every part shows.</summary>
     Private Function ExtraTabs(f As elveTec.Form1) As String
         Return String.Join(",", f.TabControl1.TabPages.Cast(Of TabPage).Skip(3).Select(Function(t) t.Text))

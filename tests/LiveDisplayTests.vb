@@ -3,8 +3,7 @@ Public Class LiveDisplayTests
     ''' <summary>Connects, picks elveTec PN > 34044 > 34044-1 and the protocol, with ports 5A-8B as digital inputs.</summary>
     Private Function Pick34044_1(bus As TestBus, protocol As Func(Of elveTec.Form1, ToolStripItem)) As elveTec.Form1
         Dim f As elveTec.Form1 = Connect(bus)
-        f.tb34044.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "34044-1").PerformClick()
-        protocol(f).PerformClick()
+        Pick(f, "34044-1", protocol(f))
         f.cbInMode.SelectedIndex = 1 ' Digital_Positive
         Return f
     End Function

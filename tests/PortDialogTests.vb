@@ -3,9 +3,7 @@ Public Class PortDialogTests
     ''' <summary>Picks a part from the elveTec PN menu and J1939, as clicks on their items do.</summary>
     Private Function Start(part As String) As elveTec.Form1
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
-        Dim menus() As ToolStripMenuItem = {f.tb34044, f.tb40044, f.tb40010}
-        menus.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).Single(Function(i) i.Text = part).PerformClick()
-        f.tsJ1939.PerformClick()
+        Pick(f, part, f.tsJ1939)
         Return f
     End Function
 

@@ -74,4 +74,16 @@ Friend Module TestSupport
     Public Sub HoldCloser(hold As Boolean)
         closer.Enabled = Not hold
     End Sub
+
+    ''' <summary>
+    ''' Picks a part from the elveTec PN menu, whose submenu must be offered, then clicks the
+    ''' protocol's Type menu item, if one is given.
+    ''' </summary>
+    Public Sub Pick(f As elveTec.Form1, part As String, Optional protocol As ToolStripItem = Nothing)
+        Dim menus() As ToolStripMenuItem = {f.tb34044, f.tb40044, f.tb40010}
+        Dim menu As ToolStripMenuItem = menus.Single(Function(m) m.DropDownItems.Cast(Of ToolStripItem).Any(Function(i) i.Text = part))
+        Assert.True(menu.Available, part & " is offered in the elveTec PN menu")
+        menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = part).PerformClick()
+        If protocol IsNot Nothing Then protocol.PerformClick()
+    End Sub
 End Module
