@@ -229,12 +229,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Asks the block at numDestSA to take the address numNewSA, then talks to the block there:
+    ''' Asks the block at numDestSA to take the address numNewSA, and to reboot (third byte 1) when
+    ''' Reboot Hardware is checked, then talks to the block there:
     ''' the J1939 offset and AddressOffset follow the new address as SwitchBlockHardwareType sets
     ''' them, and the two boxes move on as SetupHardwareByID sets them.
     ''' </summary>
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        TxRS232(New Byte() {&H18, &HEF, numDestSA.Value, ControllerAddress}, New Byte() {MSG_J939_SETSA, numNewSA.Value, 0, 0, 0, 0, 0, 0}, False, False, 8)
+        TxRS232(New Byte() {&H18, &HEF, numDestSA.Value, ControllerAddress}, New Byte() {MSG_J939_SETSA, numNewSA.Value, If(cbSAReboot.Checked, 1, 0), 0, 0, 0, 0, 0}, False, False, 8)
         J1939_AddressOffset = numNewSA.Value - BlockBaseAddress
         AddressOffset = J1939_AddressOffset
         numDestSA.Value = BlockBaseAddress + AddressOffset

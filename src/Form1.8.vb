@@ -577,12 +577,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Configure. Under CANopen it starts Timer2's configuration sequence, and sequence 2 enables
-    ''' the button again at its end. Under J1939 and DP Logic it creates the output records and
-    ''' sends the configuration messages: 40010-01 one at a time on the block's replies (Timer2),
-    ''' other parts all at once.
+    ''' Configure. It enables output control (tblPorts). Under CANopen it starts Timer2's
+    ''' configuration sequence, and sequence 2 enables the button again at its end. Under J1939 and
+    ''' DP Logic it creates the output records and sends the configuration messages: 40010-01 one
+    ''' at a time on the block's replies (Timer2), other parts all at once.
     ''' </summary>
     Private Sub btnConfigure_Click(sender As Object, e As EventArgs) Handles btnConfigure.Click
+        tblPorts.Enabled = True
         If HardwareType = BlockTypes.CANOpen Then
             CO_Configure_1 = True
             CO_ConfigState_1 = 1

@@ -46,13 +46,17 @@ Partial Public Class Form1
 
         ' Back to the tabs every part shows, then add the ones this protocol and part need, in
         ' their designer order. DefaultMainForm30 enables the port boxes of Output Configuration
-        ' only for 34044-3 and 40044-01, and those of Sensor Power Configuration only for 40044-01.
+        ' only for 34044-3 and 40044-01, and those of Sensor Power Configuration only for 40044-01;
+        ' their group is enabled with the tab.
         DefaultTabs()
         If HardwareType = BlockTypes.CANOpen Then TabControl1.TabPages.Add(tabCANopen)
         If tlTransmissionRates.Enabled Then TabControl1.TabPages.Add(tabTxRates)
         If HardwareType = BlockTypes.J1939 Or HardwareType = BlockTypes.DPLogic Then TabControl1.TabPages.Add(tabSourceAddress)
         If HardwareType = BlockTypes.CANOpen Then TabControl1.TabPages.Add(tabMisc)
-        If HardwareID = ID_34044_3 Or HardwareID = ID_40044_1 Then TabControl1.TabPages.Add(tabHWCnfg)
+        If HardwareID = ID_34044_3 Or HardwareID = ID_40044_1 Then
+            TabControl1.TabPages.Add(tabHWCnfg)
+            gpHWCnfg.Enabled = True
+        End If
         If HardwareID = ID_40044_1 Then TabControl1.TabPages.Add(tabSPCnfg)
         ToolStripDropDownButton2.Visible = (HardwareType = BlockTypes.CANOpen)
 

@@ -91,11 +91,18 @@ Public Class ConfigureTests
     End Sub
 
     <Fact>
-    Public Sub AfterConfigureACommandBoxChangeGoesOutScaledByItsFactor()
+    Public Sub AfterConfigureACommandTypedIntoItsBoxGoesOutScaledByItsFactor()
         Using bus As New TestBus()
             Dim f As elveTec.Form1 = Configure34044_1(bus)
             Assert.NotNull(bus.WaitFor("18A1E0D1#0000"))
-            f.nmCmd1A.Value = 12.5D
+            f.TabControl1.SelectedTab = f.tabPorts
+            f.Activate()
+            f.nmCmd1A.Focus()
+            Pump(100)
+            Assert.True(f.nmCmd1A.Focused, "the command box can be used")
+            f.nmCmd1A.Text = "12.5"
+            f.nmCmd1B.Focus()
+            Pump(100)
             Assert.NotNull(bus.WaitFor("18A1E0D1#7D00"))
         End Using
     End Sub

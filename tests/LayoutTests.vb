@@ -53,6 +53,19 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub On34044_3ThePort1BoxOfOutputConfigurationSetsItsPort()
+        Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
+        Pick(f, "34044-3", f.tsJ1939)
+        f.TabControl1.SelectedTab = f.tabHWCnfg
+        f.Activate()
+        f.cbPort1HWCnfg.Focus()
+        Pump(100)
+        Assert.True(f.cbPort1HWCnfg.Focused, "the box can be used")
+        f.cbPort1HWCnfg.SelectedIndex = 2
+        Assert.Equal(1, modSupport.PortConfig(1))
+    End Sub
+
+    <Fact>
     Public Sub SourceAddressBoxesFollowTheHexDecimalChoice()
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
         Pick(f, "34044-1")

@@ -79,9 +79,10 @@ Public Class PortDialogTests
             f.TabControl1.SelectedTab = f.tabSourceAddress
             f.numDestSA.Value = 224
             f.numNewSA.Value = 225
+            f.cbSAReboot.Checked = True
             Try
                 f.Button7.PerformClick()
-                Assert.NotNull(bus.WaitFor("18EFE0D1#5CE1"))
+                Assert.NotNull(bus.WaitFor("18EFE0D1#5CE101"))
                 Assert.Equal({225D, 226D}, {f.numDestSA.Value, f.numNewSA.Value})
 
                 ' Status frames (user ID in byte 5) from the old and the new address, twice as the
