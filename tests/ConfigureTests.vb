@@ -2,9 +2,7 @@ Public Class ConfigureTests
 
     ''' <summary>Chooses the bulk output mode as the user does, with the box focused.</summary>
     Private Sub ChooseOutMode(f As elveTec.Form1, index As Integer)
-        f.Activate()
-        f.cbOutMode.Focus()
-        Pump(100)
+        FocusAsUser(f, f.cbOutMode)
         f.cbOutMode.SelectedIndex = index
     End Sub
 
@@ -96,10 +94,7 @@ Public Class ConfigureTests
             Dim f As elveTec.Form1 = Configure34044_1(bus)
             Assert.NotNull(bus.WaitFor("18A1E0D1#0000"))
             f.TabControl1.SelectedTab = f.tabPorts
-            f.Activate()
-            f.nmCmd1A.Focus()
-            Pump(100)
-            Assert.True(f.nmCmd1A.Focused, "the command box can be used")
+            Assert.True(FocusAsUser(f, f.nmCmd1A), "the command box can be used")
             f.nmCmd1A.Text = "12.5"
             f.nmCmd1B.Focus()
             Pump(100)
@@ -121,9 +116,7 @@ Public Class ConfigureTests
             Assert.True(f.cbCnt7AOn.Checked)
             Assert.Null(bus.WaitFor("18EFE0D1#57", 300))
             f.TabControl1.SelectedTab = f.tabPorts
-            f.Activate()
-            f.cbCnt7AReset.Focus()
-            Pump(100)
+            FocusAsUser(f, f.cbCnt7AReset)
             f.cbCnt7AReset.Checked = True
             Assert.Equal("18EFE0D1#5705000000000000", bus.WaitFor("18EFE0D1#57"))
         End Using

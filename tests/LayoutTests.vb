@@ -45,9 +45,7 @@ Public Class LayoutTests
         f.tsJ1939.PerformClick()
         Assert.Equal("Disabled", f.bCnfg1A.Text)
         ' The mode box acts only on a change the user makes, that is, while it has the focus.
-        f.Activate()
-        f.cbOutMode.Focus()
-        Pump(100)
+        FocusAsUser(f, f.cbOutMode)
         f.cbOutMode.SelectedIndex = 1
         Assert.Equal("OnOff", f.bCnfg4B.Text)
     End Sub
@@ -57,10 +55,7 @@ Public Class LayoutTests
         Dim f As elveTec.Form1 = StartWith("1,1,250000,0,True,False")
         Pick(f, "34044-3", f.tsJ1939)
         f.TabControl1.SelectedTab = f.tabHWCnfg
-        f.Activate()
-        f.cbPort1HWCnfg.Focus()
-        Pump(100)
-        Assert.True(f.cbPort1HWCnfg.Focused, "the box can be used")
+        Assert.True(FocusAsUser(f, f.cbPort1HWCnfg), "the box can be used")
         f.cbPort1HWCnfg.SelectedIndex = 2
         Assert.Equal(1, modSupport.PortConfig(1))
     End Sub

@@ -70,6 +70,17 @@ Friend Module TestSupport
         Return f
     End Function
 
+    ''' <summary>
+    ''' Gives the control the focus, as the user's click does, so that handlers acting only on the
+    ''' user's changes run. Returns whether it took the focus: a disabled control cannot.
+    ''' </summary>
+    Public Function FocusAsUser(f As elveTec.Form1, c As Control) As Boolean
+        f.Activate()
+        c.Focus()
+        Pump(100)
+        Return c.Focused
+    End Function
+
     ''' <summary>Stops (True) or restarts (False) the dialog closer, for a test that answers a dialog itself.</summary>
     Public Sub HoldCloser(hold As Boolean)
         closer.Enabled = Not hold
