@@ -128,8 +128,9 @@ Partial Public Class Form1
         End Select
 
         If Not Connected Or (HardwareType <> BlockTypes.CANOpen And NodeTimeout = 0) Then
-            Update_OFFLINE()
+            Update_OFFLINE() : lblStatus.Text = "Offline"
         Else
+            lblStatus.Text = "Online"
             Select Case HardwareID
                 Case ID_34044_1 : Update_34044_201()
                 Case ID_34044_2 : Update_34044_202()

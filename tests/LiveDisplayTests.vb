@@ -41,15 +41,15 @@ Public Class LiveDisplayTests
         Using bus As New TestBus()
             Dim f As elveTec.Form1 = Pick34044_1(bus, Function(x) x.tsJ1939)
             Broadcast(bus)
-            Assert.Equal("1b", f.lblValue5A.Text)
+            Assert.Equal({"1b", "Online"}, {f.lblValue5A.Text, f.lblStatus.Text})
             Pump(1500) ' NodeTimeout counts out after 40 silent ticks
-            Assert.Equal({"", ""}, {f.lblValue5A.Text, f.lblValue5B.Text})
+            Assert.Equal({"", "", "Offline"}, {f.lblValue5A.Text, f.lblValue5B.Text, f.lblStatus.Text})
 
             Broadcast(bus)
             Assert.Equal("1b", f.lblValue5A.Text)
             f.tsConnect.PerformClick()
             Pump(60)
-            Assert.Equal("", f.lblValue5A.Text)
+            Assert.Equal({"", "Offline"}, {f.lblValue5A.Text, f.lblStatus.Text})
         End Using
     End Sub
 
