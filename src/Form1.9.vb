@@ -109,8 +109,9 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The live display, every tick: TimedEvent, the decoders of the protocol in use, the chosen
-    ''' part's Update_ routine (Update_OFFLINE while disconnected, or once a J1939 or DP Logic block
-    ''' has let NodeTimeout run out), then the results onto the controls of the same names.
+    ''' part's Update_ routine with Status Online (Update_OFFLINE with Status Offline while
+    ''' disconnected, or once a J1939 or DP Logic block has let NodeTimeout run out), then the
+    ''' results onto the controls of the same names.
     ''' </summary>
     Private Sub tmrUpdate_Tick(sender As Object, e As EventArgs) Handles tmrUpdate.Tick
         TimedEvent()
