@@ -68,6 +68,9 @@ Partial Public Class Form1
 		
 		TabControl1.Enabled = True
 		grpInputPowerCmd.Visible = False
+		' Sensor power can be switched wherever the group shows, except where Sensor Power Control
+		' is offered (CANopen 34044-1 and -2): there the group follows that box.
+		grpInputPowerCmd.Enabled = cbSensorPower.Checked Or Not cbSensorPower.Enabled
 		
 		btnConfigure.Enabled = True
 		
@@ -308,9 +311,8 @@ Partial Public Class Form1
 				lblMode7B.Text = "Input 7B"
 				lblMode8A.Text = "Input 8A"
 				lblMode8B.Text = "Input 8B"
-				' Only this branch touches lblCommandA and lblCommandB. Nothing in this method
-				' makes them visible again, so they stay hidden after a later reset for another
-				' model.
+				' Only this branch touches lblCommandA and lblCommandB. Nothing in this method makes them
+				' visible again; ShowHidePorts sets them for every part.
 				lblCommandA.Visible = False
 				lblCommandB.Visible = False
 				grpInputPowerCmd.Text = "Sensor Power"
@@ -411,8 +413,8 @@ Partial Public Class Form1
 				bCnfg8B.Enabled = True
 				grpCounterCnfg.Visible = False
 				grpInputPowerCmd.Visible = False
-				' Only this branch disables grpInputPowerCmd. Other branches set its Visible and
-				' Text but never set Enabled back to True.
+				' Only this branch disables grpInputPowerCmd. The reset above enables it again
+				' for the next model.
 				grpInputPowerCmd.Enabled = False
 				PortConfig(0) = 1
 				PortConfig(1) = 0

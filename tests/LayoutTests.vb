@@ -32,10 +32,12 @@ Public Class LayoutTests
         f.tsCANopen.PerformClick()
         Assert.Equal("CANopen,Transmission Rates,Miscellaneous", ExtraTabs(f))
         Assert.True(f.ToolStripDropDownButton2.Available)
+        Assert.False(f.grpInputPowerCmd.Enabled, "sensor power follows Sensor Power Control, unchecked")
 
         f.tsJ1939.PerformClick()
         Assert.Equal("Transmission Rates,Source Address", ExtraTabs(f))
         Assert.False(f.ToolStripDropDownButton2.Available)
+        Assert.True(f.grpInputPowerCmd.Enabled, "sensor power can be switched")
     End Sub
 
     <Fact>
