@@ -388,6 +388,7 @@ Partial Public Class Form1
         End If
 
         fsWriter = New StreamWriter(dlg.OpenFile())
+        Try
 
         msgtemp = BuildConfigMessages()
 
@@ -455,7 +456,9 @@ Partial Public Class Form1
             End If
         Next
 
-        fsWriter.Close()
+        Finally
+            fsWriter.Close()
+        End Try
     End Sub
 
     Sub SaveMySettings()
