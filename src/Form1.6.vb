@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' state of all the controls it covers. A control only has an effect if it is in the Handles
     ''' list and also matches one of the reference tests below.
     ''' </summary>
-    Private Sub UpdateOutput(sender As Object, e As EventArgs) Handles cbSensPw1.CheckedChanged, cbSensPw2.CheckedChanged, cbSensPw3.CheckedChanged, cbSensPw4.CheckedChanged, cbSensPw5.CheckedChanged, cbSensPw6.CheckedChanged, cbSensPw7.CheckedChanged, cbSensPw8.CheckedChanged, cbDir2A.CheckedChanged, cbDir4A.CheckedChanged, cbDir5A.CheckedChanged, cbDir6A.CheckedChanged, cbDir7A.CheckedChanged, cbDir8A.CheckedChanged, nmCmd1A.ValueChanged, nmCmd2A.ValueChanged, nmCmd3A.ValueChanged, nmCmd4A.ValueChanged, nmCmd5A.ValueChanged, nmCmd6A.ValueChanged, nmCmd7A.ValueChanged, nmCmd8A.ValueChanged, cbDir2B.CheckedChanged, cbDir4B.CheckedChanged, cbDir5B.CheckedChanged, cbDir6B.CheckedChanged, cbDir7B.CheckedChanged, cbDir8B.CheckedChanged, nmCmd1B.ValueChanged, nmCmd2B.ValueChanged, nmCmd3B.ValueChanged, nmCmd4B.ValueChanged, nmCmd5B.ValueChanged, nmCmd6B.ValueChanged, nmCmd7B.ValueChanged, nmCmd8B.ValueChanged
+    Private Sub UpdateOutput(sender As Object, e As EventArgs) Handles cbSensPw1.CheckedChanged, cbSensPw2.CheckedChanged, cbSensPw3.CheckedChanged, cbSensPw4.CheckedChanged, cbSensPw5.CheckedChanged, cbSensPw6.CheckedChanged, cbSensPw7.CheckedChanged, cbSensPw8.CheckedChanged, cbDir1A.CheckedChanged, cbDir2A.CheckedChanged, cbDir4A.CheckedChanged, cbDir5A.CheckedChanged, cbDir6A.CheckedChanged, cbDir7A.CheckedChanged, cbDir8A.CheckedChanged, nmCmd1A.ValueChanged, nmCmd2A.ValueChanged, nmCmd3A.ValueChanged, nmCmd4A.ValueChanged, nmCmd5A.ValueChanged, nmCmd6A.ValueChanged, nmCmd7A.ValueChanged, nmCmd8A.ValueChanged, cbDir1B.CheckedChanged, cbDir2B.CheckedChanged, cbDir4B.CheckedChanged, cbDir5B.CheckedChanged, cbDir6B.CheckedChanged, cbDir7B.CheckedChanged, cbDir8B.CheckedChanged, nmCmd1B.ValueChanged, nmCmd2B.ValueChanged, nmCmd3B.ValueChanged, nmCmd4B.ValueChanged, nmCmd5B.ValueChanged, nmCmd6B.ValueChanged, nmCmd7B.ValueChanged, nmCmd8B.ValueChanged
         Dim IDModeCheck As modSupport.IDModes
         ' CommandMult keeps its Integer default of 0 unless the sender's port mode is one of the
         ' modes listed below. An unlisted mode therefore scales any value to 0. On/off ports never
@@ -74,12 +74,12 @@ Partial Public Class Form1
 
 
         ' A direction checkbox event also rewrites the A-channel value bytes, so those bytes still
-        ' need a factor. The factor comes from the checkbox's own slot in CheckBoxDir.
+        ' need a factor. The factor comes from the A slot of the checkbox's port.
         If TypeOf sender Is CheckBox Then
             For Each Crtl As String In CheckBoxDir
                 If Crtl.Equals(sender.Name) Then
                     ' Keep this table identical to the one used for value boxes above.
-                    Select Case PortConfig(Array.IndexOf(CheckBoxDir, Crtl))
+                    Select Case PortConfig(Array.IndexOf(CheckBoxDir, Crtl) And Not 1)
                         Case IDModes.PWM_Bipolar, IDModes.PWM_Positive, IDModes.Unipolar_PWM, IDModes.H_Bridge_Centered_PWM,
                             IDModes.H_Bridge_Bipolar_PWM, IDModes.H_Bridge_Unipolar_PWM
                             CommandMult = 10
@@ -133,7 +133,7 @@ Partial Public Class Form1
                 End If
             Else
                 Select Case HardwareID
-                    Case 1
+                    Case 1, 3
                         ' A return of -1 means no record by that name exists, and the CAN bytes
                         ' are skipped. The CANopen write below does not depend on the record
                         ' existing, so RPDO2 is still filled.
@@ -426,9 +426,9 @@ Partial Public Class Form1
                     RPDO1_Data(0) = RPDO1_Data(0) Or (OutputCtrlData(0) << 4) Or (OutputCtrlData(1) << 5) Or (OutputCtrlData(2) << 6) Or (OutputCtrlData(3) << 7)
                 End If
             Else
-                ' HardwareID 1 moves ports 3 and 4 to the PWM2 record and RPDO3.
+                ' HardwareID 1 and 3 move ports 3 and 4 to the PWM2 record and RPDO3.
                 Select Case HardwareID
-                    Case 1
+                    Case 1, 3
                         Instance = CheckIfCANRecordExists("PWM2")
                         If Instance <> -1 Then
                             CAN_Records(Instance).Data(0) = Math.Floor(Me.nmCmd3A.Value * CommandMult Mod 256)

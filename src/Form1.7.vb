@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' Checked from code raises CheckedChanged but not Click, so the writes below never re-enter
     ''' this handler.
     ''' </summary>
-    Private Sub DirSelect(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbDir2B.Click, _
+    Private Sub DirSelect(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbDir1A.Click, cbDir1B.Click, cbDir2B.Click, _
     cbDir4B.Click, cbDir5B.Click, cbDir6B.Click, cbDir7B.Click, _
     cbDir8B.Click, cbDir2A.Click, cbDir4A.Click, cbDir5A.Click, _
     cbDir6A.Click, cbDir7A.Click, cbDir8A.Click
