@@ -239,7 +239,7 @@ Partial Public Class Form1
         J1939_AddressOffset = numNewSA.Value - BlockBaseAddress
         AddressOffset = J1939_AddressOffset
         numDestSA.Value = BlockBaseAddress + AddressOffset
-        numNewSA.Value = numDestSA.Value + 1
+        numNewSA.Value = Math.Min(numDestSA.Value + 1, numNewSA.Maximum)
     End Sub
 
 

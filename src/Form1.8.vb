@@ -175,7 +175,7 @@ Partial Public Class Form1
             Case 3
                 tsJ1939.Visible = True
                 tsCANopen.Visible = True
-                tsDPLogic.Visible = True
+                tsDPLogic.Visible = False
             Case 4
                 tsJ1939.Visible = True
                 tsCANopen.Visible = True
@@ -238,10 +238,9 @@ Partial Public Class Form1
 
         ' Both spin boxes must stay inside the Minimum..Maximum set above, or assigning Value
         ' throws. For parts 41 to 45 the range is 217..224, so AddressOffset 0 gives 217 and 218.
-        ' The new address is always the destination plus one, so the destination must stay below
-        ' 224.
-        numDestSA.Value = BlockBaseAddress + AddressOffset
-        numNewSA.Value = numDestSA.Value + 1
+        ' The new address is the destination plus one, or the top of the range at its top.
+        numDestSA.Value = Math.Min(BlockBaseAddress + AddressOffset, numDestSA.Maximum)
+        numNewSA.Value = Math.Min(numDestSA.Value + 1, numNewSA.Maximum)
 
         ' Only parts 41 to 45 and 81 set expected port modes. Any other part keeps whatever
         ' ExpectedPortModeID held before. In every case shown, port 4 expects PORT_PID_01.

@@ -93,6 +93,12 @@ Public Class PortDialogTests
                     Pump(100)
                 Next
                 Assert.Equal("34", f.lblUserID.Text)
+
+                ' The top address: the new-address box stays at the top of its range.
+                f.numNewSA.Value = 255
+                f.Button7.PerformClick()
+                Pick(f, "34044-1")
+                Assert.Equal({255D, 255D}, {f.numDestSA.Value, f.numNewSA.Value})
             Finally
                 modSupport.J1939_AddressOffset = 0
                 modCAN.AddressOffset = 0
