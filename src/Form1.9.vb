@@ -447,7 +447,7 @@ Partial Public Class Form1
                         End Select
 
                         Select Case PortConfig((i * 4) + 3)
-                            Case 1
+                            Case 1, 11
                                 Ports2(3) = IsNumOn(nmCmd6B)
                             Case Else
                                 Ports2(3) = 0
@@ -469,7 +469,7 @@ Partial Public Class Form1
                         End Select
 
                         Select Case PortConfig((i * 4) + 2)
-                            Case 1
+                            Case 1, 11
                                 Ports2(2) = IsNumOn(nmCmd8A)
                             Case Else
                                 Ports2(2) = 0
