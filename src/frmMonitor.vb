@@ -40,11 +40,11 @@ Public Class frmMonitor
             MsgView.BeginUpdate()
             Dim NewLVItem As New ListViewItem
             NewLVItem.Tag = CAN_MSG.Tag
-            ' Hex() does not zero-pad, so ID(1)=&HFE with ID(2)=&H05 shows as "FE5".
-            NewLVItem.SubItems.Add(Hex(CAN_MSG.ID(1)) & Hex(CAN_MSG.ID(2)))
+            ' ID(2) is zero-padded to two digits, so ID(1)=&HFE with ID(2)=&H05 shows as "FE05".
+            NewLVItem.SubItems.Add(Hex(CAN_MSG.ID(1)) & Hex(CAN_MSG.ID(2)).PadLeft(2, "0"c))
             NewLVItem.SubItems.Add(Hex(CAN_MSG.ID(3)))
             ' Bytes past DL are left blank. A DL outside 0 to 8 adds no data cells, so the later
-            ' write to SubItems(3) throws and the Catch ends that pass.
+            ' write to SubItems(3) throws and that message is skipped on that pass.
             Select Case CAN_MSG.DL
                 Case 0
                     NewLVItem.SubItems.Add("")
@@ -154,6 +154,7 @@ Public Class frmMonitor
         Try
             MsgView.SuspendLayout()
             For Each CANMsg As CAN_Message In IncomingCANMessages
+                Try
                 If CANMsg.ControlMsg = True Then
                     ' Row indexes shift whenever a sorted insert lands above a row, so the index
                     ' is looked up again by Tag on each pass.
@@ -222,7 +223,7 @@ Public Class frmMonitor
                                 Case 7
                                     DataDispString(7) = ""
                             End Select
-                            ItemUpdate = Hex(CANMsg.ID(1)) & Hex(CANMsg.ID(2))
+                            ItemUpdate = Hex(CANMsg.ID(1)) & Hex(CANMsg.ID(2)).PadLeft(2, "0"c)
                             ' Cells are written only when their text differs, so unchanged rows
                             ' are not repainted on each tick.
                             If MsgView.Items.Item(CANMsg.ListviewIndex).SubItems.Item(1).Text <> ItemUpdate Then
@@ -279,10 +280,14 @@ Public Class frmMonitor
                         End If
                     End If
                 End If
+                Catch exMsg As Exception
+                    Debug.WriteLine(exMsg.Message)
+                End Try
             Next
             MsgView.ResumeLayout()
         Catch ex As Exception
-
+            MsgView.ResumeLayout()
+            Debug.WriteLine(ex.Message)
         End Try
     End Sub
 
