@@ -99,6 +99,7 @@ Public Module modCAN
     Public DM13OFFData() As Byte = {&H4, &H0, &H0, &H0, &H0, &H0, &H0, &H0}  'Disables Standard 11 bit addressing
 
     Public SerialPort1 As New SerialPort()
+    Private SerialLock As New Object()
 
     Private CANMessageData(7) As Byte
     Private CANMessageID(3) As Byte
@@ -260,7 +261,9 @@ Public Module modCAN
             TxRS232(USBControlAddress, DM13OFFData, True)
             ' Closing the port ends the COMService loop, which stops only when the port is closed
             ' and Connected is False.
-            OpenRS232(ComPort, False)
+            SyncLock SerialLock
+                OpenRS232(ComPort, False)
+            End SyncLock
 
         End If
 
@@ -299,7 +302,10 @@ DevNotFound:
 
             Return status
         Catch ex As Exception
-
+            Try
+                If SerialPort1.IsOpen Then SerialPort1.Close()
+            Catch
+            End Try
             Return False
         End Try
 
@@ -527,7 +533,9 @@ ErrHandler:
         End If
 
         ' Without an open port the frame is dropped silently.
+        Monitor.Enter(SerialLock)
         If SerialPort1.IsOpen <> True Then
+            Monitor.Exit(SerialLock)
             Exit Sub
         End If
 
@@ -540,6 +548,7 @@ ErrHandler:
             DL = databytes.Length
             DataToSend = {StartByte, address(0), address(1), address(2), address(3), DL, databytes(0), databytes(1), databytes(2), databytes(3), databytes(4), databytes(5), databytes(6), databytes(7), StopByte}
             SerialPort1.Write(DataToSend, 0, DataToSend.Length)
+            Monitor.Exit(SerialLock)
             ' Each frame blocks at least 1 ms, so a burst of N frames takes at least N ms.
             Thread.Sleep(1)
 
@@ -593,6 +602,7 @@ ErrHandler:
         SerialPort1.Write(Header, 0, Header.Length)
         SerialPort1.Write(SendData, 0, SendData.Length - 1)
         SerialPort1.Write(EndByte, 0, EndByte.Length)
+        Monitor.Exit(SerialLock)
         Thread.Sleep(1)
 
         Exit Sub
@@ -650,6 +660,7 @@ ErrHandler:
         Dim tmpbuf() As Byte
         Dim itm As Byte
 
+        SyncLock SerialLock
         If SerialPort1.IsOpen = True Then
 
             If SerialPort1.BytesToRead > 0 Then
@@ -779,6 +790,7 @@ ErrHandler:
             End If
 
         End If
+        End SyncLock
 
     End Sub
     ''' <summary>
@@ -796,12 +808,12 @@ ErrHandler:
                 If data.Name = "EMPTY" Then
                     Continue For
                 End If
-                ReDim CANMessageID(4)
+                ReDim CANMessageID(3)
                 CANMessageID(0) = data.CAN_ID_0
                 CANMessageID(1) = data.CAN_ID_1
                 CANMessageID(2) = data.CAN_ID_2
                 CANMessageID(3) = data.CAN_ID_3
-                ReDim CANMessageData(8)
+                ReDim CANMessageData(7)
                 CANMessageData(0) = data.Data(0)
                 CANMessageData(1) = data.Data(1)
                 CANMessageData(2) = data.Data(2)
@@ -1415,7 +1427,7 @@ ErrHandler:
 
 
         'Check for NI message
-        If canmsg.ID(0) = &HFF And canmsg.ID(0) = &HFF And canmsg.ID(0) = &HFF And canmsg.ID(0) = &HFF Then
+        If canmsg.ID(0) = &HFF And canmsg.ID(1) = &HFF And canmsg.ID(2) = &HFF And canmsg.ID(3) = &HFF Then
             'found NI board
             UCGVersion = canmsg.Data(0) & "." & CStr(canmsg.Data(1))
             Exit Sub
