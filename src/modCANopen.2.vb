@@ -32,41 +32,42 @@ Partial Module modCANopen
                 If lines IsNot Nothing Then
                     ' The model check decides whether anything is written. mode starts False, so a
                     ' HardwareID outside 1 to 5 exports nothing and shows no message.
+                    Dim partNo As String = If(lines.Length > 1, Mid(lines(1), 10, 9), "")
                     Select Case HardwareID
                         Case = 1
                             ' Nine characters starting at index 9 of the second line must equal
                             ' this model's part string. If the file has fewer than two lines, or
-                            ' that line is shorter than 18 characters, an exception is thrown
-                            ' before any dialog for saving opens.
-                            If lines(1).Substring(9, 9) = "37000-561" Then
+                            ' that line is shorter than 18 characters, the check fails and
+                            ' "Wrong Block" is shown before any dialog for saving opens.
+                            If partNo = "37000-561" Then
                                 mode = True
                             Else
                                 mode = False
                                 MsgBox("Wrong Block")
                             End If
                         Case = 2
-                            If lines(1).Substring(9, 9) = "37000-562" Then
+                            If partNo = "37000-562" Then
                                 mode = True
                             Else
                                 mode = False
                                 MsgBox("Wrong Block")
                             End If
                         Case = 3
-                            If lines(1).Substring(9, 9) = "37000-563" Then
+                            If partNo = "37000-563" Then
                                 mode = True
                             Else
                                 mode = False
                                 MsgBox("Wrong Block")
                             End If
                         Case = 4
-                            If lines(1).Substring(9, 9) = "37000-564" Then
+                            If partNo = "37000-564" Then
                                 mode = True
                             Else
                                 mode = False
                                 MsgBox("Wrong Block")
                             End If
                         Case = 5
-                            If lines(1).Substring(9, 9) = "37000-565" Then
+                            If partNo = "37000-565" Then
                                 mode = True
                             Else
                                 mode = False
