@@ -99,25 +99,25 @@ Partial Module modCANopen
                     PortConfig(1) = (CANopen_Records(20).SubIndex(1) >> 4) And &HF
 
                     PortConfig(2) = CANopen_Records(20).SubIndex(2) And &HF
-                    PortConfig(3) = CANopen_Records(20).SubIndex(2) And &HF
+                    PortConfig(3) = (CANopen_Records(20).SubIndex(2) >> 4) And &HF
 
                     PortConfig(4) = CANopen_Records(20).SubIndex(3) And &HF
                     PortConfig(5) = (CANopen_Records(20).SubIndex(3) >> 4) And &HF
 
                     PortConfig(6) = CANopen_Records(20).SubIndex(4) And &HF
-                    PortConfig(7) = CANopen_Records(20).SubIndex(4) And &HF
+                    PortConfig(7) = (CANopen_Records(20).SubIndex(4) >> 4) And &HF
 
                     PortConfig(8) = CANopen_Records(20).SubIndex(5) And &HF
-                    PortConfig(9) = CANopen_Records(20).SubIndex(5) And &HF
+                    PortConfig(9) = (CANopen_Records(20).SubIndex(5) >> 4) And &HF
 
                     PortConfig(10) = CANopen_Records(20).SubIndex(6) And &HF
-                    PortConfig(11) = CANopen_Records(20).SubIndex(6) And &HF
+                    PortConfig(11) = (CANopen_Records(20).SubIndex(6) >> 4) And &HF
 
                     PortConfig(12) = CANopen_Records(20).SubIndex(7) And &HF
-                    PortConfig(13) = CANopen_Records(20).SubIndex(7) And &HF
+                    PortConfig(13) = (CANopen_Records(20).SubIndex(7) >> 4) And &HF
 
                     PortConfig(14) = CANopen_Records(20).SubIndex(8) And &HF
-                    PortConfig(15) = CANopen_Records(20).SubIndex(8) And &HF
+                    PortConfig(15) = (CANopen_Records(20).SubIndex(8) >> 4) And &HF
 
                 Case MCP.Stand_Alone_AD
 

@@ -124,6 +124,11 @@ Public Class FileTests
         Assert.Equal("OnOff", f.bCnfg1A.Text)
         f.TabControl1.SelectedTab = f.tabPorts
         Assert.True(f.lblCommandA.Visible)
+
+        ' 34044-4 keeps two ports in each byte of 2001: port 2A in the low nibble, 2B in the high.
+        IO.File.WriteAllLines(dcf, {"[DeviceInfo]", "OrderCode=DP-34044-4-200", "[2001sub2]", "ParameterValue=50"})
+        ClickWithFiles(f.OpenToolStripMenuItem1, dcf)
+        Assert.Equal({4, 2, 3}, {modSupport.HardwareID, modSupport.PortConfig(2), modSupport.PortConfig(3)})
         IO.File.Delete(eds)
         IO.File.Delete(dcf)
     End Sub
