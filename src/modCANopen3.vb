@@ -274,6 +274,7 @@ Partial Module modCANopen
 
                         Case "[2004]"
 
+                            Index = "[2004]"
                         Case "[2004sub1]"
                             Index = "[2004sub1]"
                         Case "[2004sub2]"
