@@ -54,17 +54,17 @@ Partial Module modProcessUI
                             HWCfng_CNFG2_Stat = ui_lblDPLF2_CNFG2
                             ' Battery uses 0.1 V per count, with Data(0) as the low byte. For
                             ' example, Data(1)=1 and Data(0)=232 give 488, shown as 48.8 V.
-                            ui_lblDPLF2_BATT = CStr(CDec(CANopen_TPDO(6).Data(0) + ((CANopen_TPDO(6).Data(1) And &H3FF) << 8)) / 10) & " V"
+                            ui_lblDPLF2_BATT = CStr(CDec(CANopen_TPDO(6).Data(0) + ((CANopen_TPDO(6).Data(1) And &H3) << 8)) / 10) & " V"
                             ' Index 0 of cbTempType selects Fahrenheit.
                             If Form1.cbTempType.SelectedIndex = 0 Then
                                 'Fahrenheit
-                                ui_lblDPLF2_TEMP = CStr(CInt((((CANopen_TPDO(6).Data(2)) + ((CANopen_TPDO(6).Data(3) And &HFFF) << 8)) * 0.1) - 100)) & " °F"
+                                ui_lblDPLF2_TEMP = CStr(CInt((((CANopen_TPDO(6).Data(2)) + ((CANopen_TPDO(6).Data(3) And &HF) << 8)) * 0.1) - 100)) & " °F"
                             Else        'Celsius
                                 ' Celsius is computed from the Fahrenheit value after CInt has
                                 ' rounded it, so the value is rounded twice. For example, a raw
                                 ' value of 1700 gives 70 °F, and (70-32)/1.8 = 21.1 is shown as 21
                                 ' °C.
-                                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((CANopen_TPDO(6).Data(2)) + ((CANopen_TPDO(6).Data(3) And &HFFF) << 8)) * 0.1) - 100) - 32) / 1.8, 0)) & " °C"
+                                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((CANopen_TPDO(6).Data(2)) + ((CANopen_TPDO(6).Data(3) And &HF) << 8)) * 0.1) - 100) - 32) / 1.8, 0)) & " °C"
                             End If
                             ' These models have no third configuration value, so it is always
                             ' shown as 0.
@@ -312,14 +312,14 @@ Partial Module modProcessUI
                             HWCfng_CNFG2_Stat = ui_lblDPLF2_CNFG2
                             ' Same 0.1 V scaling as model 1. Model 2 reads battery and temperature
                             ' from this TPDO instead of the seventh.
-                            ui_lblDPLF2_BATT = CStr(CDec(CANopen_TPDO(8).Data(0) + ((CANopen_TPDO(8).Data(1) And &H3FF) << 8)) / 10) & " V"
+                            ui_lblDPLF2_BATT = CStr(CDec(CANopen_TPDO(8).Data(0) + ((CANopen_TPDO(8).Data(1) And &H3) << 8)) / 10) & " V"
                             If Form1.cbTempType.SelectedIndex = 0 Then
                                 'Fahrenheit
-                                ui_lblDPLF2_TEMP = CStr(CInt((((CANopen_TPDO(8).Data(2)) + ((CANopen_TPDO(8).Data(3) And &HFFF) << 8)) * 0.1) - 100)) & " °F"
+                                ui_lblDPLF2_TEMP = CStr(CInt((((CANopen_TPDO(8).Data(2)) + ((CANopen_TPDO(8).Data(3) And &HF) << 8)) * 0.1) - 100)) & " °F"
                             Else        'Celsius
                                 ' Celsius is derived from the Fahrenheit value after it has been
                                 ' rounded, the same as in TPDO7.
-                                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((CANopen_TPDO(8).Data(2)) + ((CANopen_TPDO(8).Data(3) And &HFFF) << 8)) * 0.1) - 100) - 32) / 1.8, 0)) & " °C"
+                                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((CANopen_TPDO(8).Data(2)) + ((CANopen_TPDO(8).Data(3) And &HF) << 8)) * 0.1) - 100) - 32) / 1.8, 0)) & " °C"
                             End If
                             ui_lblDPLF2_CNFG3 = 0
                         Case 4

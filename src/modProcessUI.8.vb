@@ -86,19 +86,19 @@ Partial Module modProcessUI
             ' This keeps a copy of the CNFG2 text as last shown.
             HWCfng_CNFG2_Stat = ui_lblDPLF2_CNFG2
             'Conversion to 100*((256*(data.[3] & 0x03)) + data.[2])/1000 factor of 10 (1*2*5) and coefficient of 100
-            ui_lblDPLF2_BATT = CStr(((((msg.Data(3) And &H3FF) << 8) Or msg.Data(2)) / 10D)) + " V"
+            ui_lblDPLF2_BATT = CStr(((((msg.Data(3) And &H3) << 8) Or msg.Data(2)) / 10D)) + " V"
             ' SelectedIndex 0 shows Fahrenheit. Any other index, including -1 for no selection,
             ' shows Celsius.
             If .cbTempType.SelectedIndex = 0 Then
                 'Conversions perform .1 * ((4096 * (data.[5] and 15) + data.[4]) - 1000
                 ' which uses only the 12-bit resolution for temperature so bits [4095 or 0FFF] and 100 factor
-                ui_lblDPLF2_TEMP = CStr(CStr(CInt((((msg.Data(5) And &HFFF) << 8) Or msg.Data(4)) * 0.1 - 100))) + " °F"
+                ui_lblDPLF2_TEMP = CStr(CStr(CInt((((msg.Data(5) And &HF) << 8) Or msg.Data(4)) * 0.1 - 100))) + " °F"
             Else
                 ' Here the value in °F is first rounded with CInt, then converted. For example,
                 ' Data(5) = 0x07 and Data(4) = 0xD0 give 2000 × 0.1 − 100 = 100 °F, and (100 − 32)
                 ' / 1.8 = 37.8, which rounds to "38 °C". Both CInt and Math.Round round a tie to
                 ' the even number.
-                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((msg.Data(5) And &HFFF) << 8) Or msg.Data(4)) * 0.1 - 100) - 32) / 1.8, 0)) + " °C"
+                ui_lblDPLF2_TEMP = CStr(Math.Round((CInt((((msg.Data(5) And &HF) << 8) Or msg.Data(4)) * 0.1 - 100) - 32) / 1.8, 0)) + " °C"
             End If
             ' Data(6) is shown as decimal text, like CNFG1 and CNFG2.
             ui_lblDPLF2_CNFG3 = msg.Data(6)
