@@ -3451,9 +3451,8 @@ Module ui_update
     End Sub
 
     ''' <summary>
-    ''' Model 40010_201 does not allocate new arrays. It writes slots 0 to 7 into whichever arrays
-    ''' are current, so slots 8 to 15 keep the text the last Update_ routine left there, or stay
-    ''' Nothing if that routine left them so. No port here has a Case 0 branch: code 0 falls to Case
+    ''' Model 40010_201 allocates new arrays and writes slots 0 to 7 only, so slots 8 to 15 stay
+    ''' Nothing. No port here has a Case 0 branch: code 0 falls to Case
     ''' Else and shows the raw reading and status instead of blanks. ShowHide_40010_201 hides the
     ''' numerics for ports 3 and 4, but this routine still fills slots 4 to 7.
     ''' </summary>
@@ -3463,6 +3462,10 @@ Module ui_update
         ' Data is to be updated by the data update module according to the information
         ' contained in the UI, Actions, Ports and Cmd values variable
         '
+
+        ' Update the data containing the port values
+        sPortValue = New String(16) {}
+        sPortStatus = New String(16) {}
 
         ' Port 1A
         Select Case modSupport.PortConfig(0)

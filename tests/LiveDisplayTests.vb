@@ -33,6 +33,11 @@ Public Class LiveDisplayTests
             Assert.Equal({"0", "1", "3", "2"}, {f.lblDPLFd1.Text, f.lblDPLFd2.Text, f.lblDPLFd3.Text, f.lblDPLFd4.Text})
             ' Commands 52 to 57 all done turn a 34044-1's Configure button green.
             Assert.Equal(Drawing.Color.Green, f.btnConfigure.BackColor)
+
+            ' 40010-01 has four ports: 5A to 8B show nothing of the part before.
+            Pick(f, "40010-01")
+            Pump(100)
+            Assert.Equal({"Online", ""}, {f.lblStatus.Text, f.lblValue5A.Text})
         End Using
     End Sub
 
