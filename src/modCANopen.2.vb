@@ -478,10 +478,10 @@ Partial Module modCANopen
                                             Select Case HardwareID
                                                 Case = 1
                                                     ' Only models 1 and 2 add the sensor power flag, and
-                                                    ' they OR the value of I1809 into slot 2 on top of
+                                                    ' they OR &H10 into slot 2 on top of
                                                     ' the bits above.
                                                     If .cbSensorPower.Checked Then
-                                                        IntValues(2) = IntValues(2) Or I1809
+                                                        IntValues(2) = IntValues(2) Or &H10
                                                     Else
                                                         IntValues(2) = IntValues(2) And &HCFS
                                                     End If
@@ -496,7 +496,7 @@ Partial Module modCANopen
                                                     IntValues(5) = .numUserID.Value
                                                 Case = 2
                                                     If .cbSensorPower.Checked Then
-                                                        IntValues(2) = IntValues(2) Or I1809
+                                                        IntValues(2) = IntValues(2) Or &H10
                                                     Else
                                                         IntValues(2) = IntValues(2) And &HCFS
                                                     End If
@@ -556,9 +556,9 @@ Partial Module modCANopen
                                             ' Pairs six to eight use the PortConfig indices named
                                             ' here as they stand, following the same low-then-high
                                             ' order.
-                                            IntValues(6) = PortConfig(10) Or (PortConfig(I1804) << 4)
-                                            IntValues(7) = PortConfig(I1805) Or (PortConfig(I1806) << 4)
-                                            IntValues(8) = PortConfig(I1807) Or (PortConfig(I1808) << 4)
+                                            IntValues(6) = PortConfig(10) Or (PortConfig(11) << 4)
+                                            IntValues(7) = PortConfig(12) Or (PortConfig(13) << 4)
+                                            IntValues(8) = PortConfig(14) Or (PortConfig(15) << 4)
                                         ' Sub1 to sub8 write slots 1 to 8 as packed above, for
                                         ' every model.
                                         Case = "[2001sub1]"
@@ -626,28 +626,28 @@ Partial Module modCANopen
                                                     ' From channel 5 on, the target slots and gain
                                                     ' indices use the identifiers shown here as they
                                                     ' stand, keeping the Kp then Ki order.
-                                                    IntValues(I1804) = .Kp(5) * 100
-                                                    IntValues(I1805) = .Ki(5) * 100
-                                                    IntValues(I1806) = .Kp(6) * 100
-                                                    IntValues(I1807) = .Ki(6) * 100
-                                                    IntValues(I1808) = .Kp(7) * 100
-                                                    IntValues(I1809) = .Ki(7) * 100
+                                                    IntValues(11) = .Kp(5) * 100
+                                                    IntValues(12) = .Ki(5) * 100
+                                                    IntValues(13) = .Kp(6) * 100
+                                                    IntValues(14) = .Ki(6) * 100
+                                                    IntValues(15) = .Kp(7) * 100
+                                                    IntValues(16) = .Ki(7) * 100
                                                     ' Models 1 and 4 fill only eight channels. The rest
                                                     ' of the 32 slots are zeroed so that every [2002]
                                                     ' sub-entry writes 0 instead of a value left over
                                                     ' from another section.
-                                                    IntValues(I180A) = 0
-                                                    IntValues(I180B) = 0
-                                                    IntValues(I2000) = 0
+                                                    IntValues(17) = 0
+                                                    IntValues(18) = 0
+                                                    IntValues(19) = 0
                                                     IntValues(20) = 0
-                                                    IntValues(I2002) = 0
-                                                    IntValues(I2003) = 0
-                                                    IntValues(I2004) = 0
-                                                    IntValues(I2005) = 0
-                                                    IntValues(I3000) = 0
-                                                    IntValues(I3001) = 0
-                                                    IntValues(I6423) = 0
-                                                    IntValues(I6426) = 0
+                                                    IntValues(21) = 0
+                                                    IntValues(22) = 0
+                                                    IntValues(23) = 0
+                                                    IntValues(24) = 0
+                                                    IntValues(25) = 0
+                                                    IntValues(26) = 0
+                                                    IntValues(27) = 0
+                                                    IntValues(28) = 0
                                                     IntValues(29) = 0
                                                     IntValues(30) = 0
                                                     IntValues(31) = 0
@@ -665,28 +665,28 @@ Partial Module modCANopen
                                                     IntValues(8) = .Ki(3) * 100
                                                     IntValues(9) = .Kp(4) * 100
                                                     IntValues(10) = .Ki(4) * 100
-                                                    IntValues(I1804) = .Kp(5) * 100
-                                                    IntValues(I1805) = .Ki(5) * 100
-                                                    IntValues(I1806) = .Kp(6) * 100
-                                                    IntValues(I1807) = .Ki(6) * 100
-                                                    IntValues(I1808) = .Kp(7) * 100
-                                                    IntValues(I1809) = .Ki(7) * 100
-                                                    IntValues(I180A) = .Kp(8) * 100
-                                                    IntValues(I180B) = .Ki(8) * 100
-                                                    IntValues(I2000) = .Kp(9) * 100
+                                                    IntValues(11) = .Kp(5) * 100
+                                                    IntValues(12) = .Ki(5) * 100
+                                                    IntValues(13) = .Kp(6) * 100
+                                                    IntValues(14) = .Ki(6) * 100
+                                                    IntValues(15) = .Kp(7) * 100
+                                                    IntValues(16) = .Ki(7) * 100
+                                                    IntValues(17) = .Kp(8) * 100
+                                                    IntValues(18) = .Ki(8) * 100
+                                                    IntValues(19) = .Kp(9) * 100
                                                     IntValues(20) = .Ki(9) * 100
-                                                    IntValues(I2002) = .Kp(10) * 100
-                                                    IntValues(I2003) = .Ki(10) * 100
-                                                    IntValues(I2004) = .Kp(I1804) * 100
-                                                    IntValues(I2005) = .Ki(I1804) * 100
-                                                    IntValues(I3000) = .Kp(I1805) * 100
-                                                    IntValues(I3001) = .Ki(I1805) * 100
-                                                    IntValues(I6423) = .Kp(I1806) * 100
-                                                    IntValues(I6426) = .Ki(I1806) * 100
-                                                    IntValues(29) = .Kp(I1807) * 100
-                                                    IntValues(30) = .Ki(I1807) * 100
-                                                    IntValues(31) = .Kp(I1808) * 100
-                                                    IntValues(32) = .Ki(I1808) * 100
+                                                    IntValues(21) = .Kp(10) * 100
+                                                    IntValues(22) = .Ki(10) * 100
+                                                    IntValues(23) = .Kp(11) * 100
+                                                    IntValues(24) = .Ki(11) * 100
+                                                    IntValues(25) = .Kp(12) * 100
+                                                    IntValues(26) = .Ki(12) * 100
+                                                    IntValues(27) = .Kp(13) * 100
+                                                    IntValues(28) = .Ki(13) * 100
+                                                    IntValues(29) = .Kp(14) * 100
+                                                    IntValues(30) = .Ki(14) * 100
+                                                    IntValues(31) = .Kp(15) * 100
+                                                    IntValues(32) = .Ki(15) * 100
                                             End Select
                                         ' Sub1 to sub20 (hexadecimal) read slots 1 to 32 in order.
                                         ' Sub-indices B to 20 use the slot identifiers exactly as
@@ -743,47 +743,47 @@ Partial Module modCANopen
                                             End If
                                         Case = "[2002subB]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1804).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(11).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002subC]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1805).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(12).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002subD]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1806).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(13).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002subE]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1807).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(14).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002subF]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1808).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(15).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub10]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1809).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(16).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub11]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I180A).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(17).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub12]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I180B).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(18).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub13]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I2000).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(19).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub14]"
@@ -793,42 +793,42 @@ Partial Module modCANopen
                                             End If
                                         Case = "[2002sub15]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I2002).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(21).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub16]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I2003).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(22).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub17]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I2004).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(23).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub18]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I2005).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(24).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub19]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I3000).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(25).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub1A]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I3001).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(26).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub1B]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I6423).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(27).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub1C]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I6426).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(28).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[2002sub1D]"
@@ -910,12 +910,12 @@ Partial Module modCANopen
                                                     IntValues(8) = Delta(7)
                                                     IntValues(9) = 0
                                                     IntValues(10) = 0
-                                                    IntValues(I1804) = 0
-                                                    IntValues(I1805) = 0
-                                                    IntValues(I1806) = 0
-                                                    IntValues(I1807) = 0
-                                                    IntValues(I1808) = 0
-                                                    IntValues(I1809) = 0
+                                                    IntValues(11) = 0
+                                                    IntValues(12) = 0
+                                                    IntValues(13) = 0
+                                                    IntValues(14) = 0
+                                                    IntValues(15) = 0
+                                                    IntValues(16) = 0
                                                 Case = 2
                                                     IntValues(1) = Delta(0)
                                                     IntValues(2) = Delta(1)
@@ -927,12 +927,12 @@ Partial Module modCANopen
                                                     IntValues(8) = Delta(7)
                                                     IntValues(9) = Delta(8)
                                                     IntValues(10) = Delta(9)
-                                                    IntValues(I1804) = Delta(10)
-                                                    IntValues(I1805) = Delta(I1804)
-                                                    IntValues(I1806) = Delta(I1805)
-                                                    IntValues(I1807) = Delta(I1806)
-                                                    IntValues(I1808) = Delta(I1807)
-                                                    IntValues(I1809) = Delta(I1808)
+                                                    IntValues(11) = Delta(10)
+                                                    IntValues(12) = Delta(11)
+                                                    IntValues(13) = Delta(12)
+                                                    IntValues(14) = Delta(13)
+                                                    IntValues(15) = Delta(14)
+                                                    IntValues(16) = Delta(15)
                                             End Select
                                         ' Sub1 to sub10 (hexadecimal) read the sixteen Delta slots
                                         ' in the order they were filled above.
@@ -988,32 +988,32 @@ Partial Module modCANopen
                                             End If
                                         Case = "[6426subB]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1804).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(11).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[6426subC]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1805).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(12).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[6426subD]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1806).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(13).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[6426subE]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1807).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(14).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[6426subF]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1808).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(15).ToString)
                                                 Title = ""
                                             End If
                                         Case = "[6426sub10]"
                                             If strLine = "PDOMapping=0" Then
-                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(I1809).ToString)
+                                                myStreamWriter.WriteLine("ParameterValue=" & IntValues(16).ToString)
                                                 Title = ""
                                             End If
                                     End Select

@@ -10,13 +10,13 @@ Partial Module modCANopen
 
         With Form1
 
-            .numInhibit.Value = CANopen_Records(0).SubIndex(0)
-            .numHeartbeat.Value = CANopen_Records(1).SubIndex(0)
-            .numRPDO1.Value = CANopen_Records(2).SubIndex(5)
-            .numRPDO2.Value = CANopen_Records(3).SubIndex(5)
-            .numRPDO3.Value = CANopen_Records(4).SubIndex(5)
-            .numRPDO4.Value = CANopen_Records(5).SubIndex(5)
-            .numRPDO5.Value = CANopen_Records(6).SubIndex(5)
+            .numInhibit.Value = CANopen_Records(I1015).SubIndex(0)
+            .numHeartbeat.Value = CANopen_Records(I1017).SubIndex(0)
+            .numRPDO1.Value = CANopen_Records(I1400).SubIndex(5)
+            .numRPDO2.Value = CANopen_Records(I1401).SubIndex(5)
+            .numRPDO3.Value = CANopen_Records(I1402).SubIndex(5)
+            .numRPDO4.Value = CANopen_Records(I1403).SubIndex(5)
+            .numRPDO5.Value = CANopen_Records(I1404).SubIndex(5)
 
             ' The record layout depends on HardwareID. Heated_Mirror and Heated_Gauges have ten
             ' TPDO records at positions 7 to 16, while the others have eight at positions 11 to
@@ -25,10 +25,10 @@ Partial Module modCANopen
 
                 Case MCP.Heated_Mirror, MCP.Heated_Gauges
 
-                    .numTPDO1.Value = CANopen_Records(7).SubIndex(5)
-                    .numTPDO2.Value = CANopen_Records(8).SubIndex(5)
-                    .numTPDO3.Value = CANopen_Records(9).SubIndex(5)
-                    .numTPDO4.Value = CANopen_Records(10).SubIndex(5)
+                    .numTPDO1.Value = CANopen_Records(I1800).SubIndex(5)
+                    .numTPDO2.Value = CANopen_Records(I1801).SubIndex(5)
+                    .numTPDO3.Value = CANopen_Records(I1802).SubIndex(5)
+                    .numTPDO4.Value = CANopen_Records(I1803).SubIndex(5)
                     .numTPDO5.Value = CANopen_Records(I1804).SubIndex(5)
                     .numTPDO6.Value = CANopen_Records(I1805).SubIndex(5)
                     .numTPDO7.Value = CANopen_Records(I1806).SubIndex(5)
@@ -95,29 +95,29 @@ Partial Module modCANopen
 
                 Case MCP.Punching
 
-                    PortConfig(0) = CANopen_Records(20).SubIndex(1) And &HF
-                    PortConfig(1) = (CANopen_Records(20).SubIndex(1) >> 4) And &HF
+                    PortConfig(0) = CANopen_Records(I2001).SubIndex(1) And &HF
+                    PortConfig(1) = (CANopen_Records(I2001).SubIndex(1) >> 4) And &HF
 
-                    PortConfig(2) = CANopen_Records(20).SubIndex(2) And &HF
-                    PortConfig(3) = (CANopen_Records(20).SubIndex(2) >> 4) And &HF
+                    PortConfig(2) = CANopen_Records(I2001).SubIndex(2) And &HF
+                    PortConfig(3) = (CANopen_Records(I2001).SubIndex(2) >> 4) And &HF
 
-                    PortConfig(4) = CANopen_Records(20).SubIndex(3) And &HF
-                    PortConfig(5) = (CANopen_Records(20).SubIndex(3) >> 4) And &HF
+                    PortConfig(4) = CANopen_Records(I2001).SubIndex(3) And &HF
+                    PortConfig(5) = (CANopen_Records(I2001).SubIndex(3) >> 4) And &HF
 
-                    PortConfig(6) = CANopen_Records(20).SubIndex(4) And &HF
-                    PortConfig(7) = (CANopen_Records(20).SubIndex(4) >> 4) And &HF
+                    PortConfig(6) = CANopen_Records(I2001).SubIndex(4) And &HF
+                    PortConfig(7) = (CANopen_Records(I2001).SubIndex(4) >> 4) And &HF
 
-                    PortConfig(8) = CANopen_Records(20).SubIndex(5) And &HF
-                    PortConfig(9) = (CANopen_Records(20).SubIndex(5) >> 4) And &HF
+                    PortConfig(8) = CANopen_Records(I2001).SubIndex(5) And &HF
+                    PortConfig(9) = (CANopen_Records(I2001).SubIndex(5) >> 4) And &HF
 
-                    PortConfig(10) = CANopen_Records(20).SubIndex(6) And &HF
-                    PortConfig(11) = (CANopen_Records(20).SubIndex(6) >> 4) And &HF
+                    PortConfig(10) = CANopen_Records(I2001).SubIndex(6) And &HF
+                    PortConfig(11) = (CANopen_Records(I2001).SubIndex(6) >> 4) And &HF
 
-                    PortConfig(12) = CANopen_Records(20).SubIndex(7) And &HF
-                    PortConfig(13) = (CANopen_Records(20).SubIndex(7) >> 4) And &HF
+                    PortConfig(12) = CANopen_Records(I2001).SubIndex(7) And &HF
+                    PortConfig(13) = (CANopen_Records(I2001).SubIndex(7) >> 4) And &HF
 
-                    PortConfig(14) = CANopen_Records(20).SubIndex(8) And &HF
-                    PortConfig(15) = (CANopen_Records(20).SubIndex(8) >> 4) And &HF
+                    PortConfig(14) = CANopen_Records(I2001).SubIndex(8) And &HF
+                    PortConfig(15) = (CANopen_Records(I2001).SubIndex(8) >> 4) And &HF
 
                 Case MCP.Stand_Alone_AD
 
@@ -145,29 +145,29 @@ Partial Module modCANopen
                     ' Each byte holds two ports: the low nibble is the even port and the high
                     ' nibble is the odd one. For example, &H21 gives PortConfig(0) = 1 and
                     ' PortConfig(1) = 2.
-                    PortConfig(0) = CANopen_Records(20).SubIndex(1) And &HF
-                    PortConfig(1) = (CANopen_Records(20).SubIndex(1) >> 4) And &HF
+                    PortConfig(0) = CANopen_Records(I2001).SubIndex(1) And &HF
+                    PortConfig(1) = (CANopen_Records(I2001).SubIndex(1) >> 4) And &HF
 
-                    PortConfig(2) = CANopen_Records(20).SubIndex(2) And &HF
-                    PortConfig(3) = (CANopen_Records(20).SubIndex(2) >> 4) And &HF
+                    PortConfig(2) = CANopen_Records(I2001).SubIndex(2) And &HF
+                    PortConfig(3) = (CANopen_Records(I2001).SubIndex(2) >> 4) And &HF
 
-                    PortConfig(4) = CANopen_Records(20).SubIndex(3) And &HF
-                    PortConfig(5) = (CANopen_Records(20).SubIndex(3) >> 4) And &HF
+                    PortConfig(4) = CANopen_Records(I2001).SubIndex(3) And &HF
+                    PortConfig(5) = (CANopen_Records(I2001).SubIndex(3) >> 4) And &HF
 
-                    PortConfig(6) = CANopen_Records(20).SubIndex(4) And &HF
-                    PortConfig(7) = (CANopen_Records(20).SubIndex(4) >> 4) And &HF
+                    PortConfig(6) = CANopen_Records(I2001).SubIndex(4) And &HF
+                    PortConfig(7) = (CANopen_Records(I2001).SubIndex(4) >> 4) And &HF
 
-                    PortConfig(8) = CANopen_Records(20).SubIndex(5) And &HF
-                    PortConfig(9) = (CANopen_Records(20).SubIndex(5) >> 4) And &HF
+                    PortConfig(8) = CANopen_Records(I2001).SubIndex(5) And &HF
+                    PortConfig(9) = (CANopen_Records(I2001).SubIndex(5) >> 4) And &HF
 
-                    PortConfig(10) = CANopen_Records(20).SubIndex(6) And &HF
-                    PortConfig(11) = (CANopen_Records(20).SubIndex(6) >> 4) And &HF
+                    PortConfig(10) = CANopen_Records(I2001).SubIndex(6) And &HF
+                    PortConfig(11) = (CANopen_Records(I2001).SubIndex(6) >> 4) And &HF
 
-                    PortConfig(12) = CANopen_Records(20).SubIndex(7) And &HF
-                    PortConfig(13) = (CANopen_Records(20).SubIndex(7) >> 4) And &HF
+                    PortConfig(12) = CANopen_Records(I2001).SubIndex(7) And &HF
+                    PortConfig(13) = (CANopen_Records(I2001).SubIndex(7) >> 4) And &HF
 
-                    PortConfig(14) = CANopen_Records(20).SubIndex(8) And &HF
-                    PortConfig(15) = (CANopen_Records(20).SubIndex(8) >> 4) And &HF
+                    PortConfig(14) = CANopen_Records(I2001).SubIndex(8) And &HF
+                    PortConfig(15) = (CANopen_Records(I2001).SubIndex(8) >> 4) And &HF
 
             End Select
 
@@ -184,28 +184,28 @@ Partial Module modCANopen
             .Ki(3) = CANopen_Records(I2002).SubIndex(8) / 100
             .Kp(4) = CANopen_Records(I2002).SubIndex(9) / 100
             .Ki(4) = CANopen_Records(I2002).SubIndex(10) / 100
-            .Kp(5) = CANopen_Records(I2002).SubIndex(I1804) / 100
-            .Ki(5) = CANopen_Records(I2002).SubIndex(I1805) / 100
-            .Kp(6) = CANopen_Records(I2002).SubIndex(I1806) / 100
-            .Ki(6) = CANopen_Records(I2002).SubIndex(I1807) / 100
-            .Kp(7) = CANopen_Records(I2002).SubIndex(I1808) / 100
-            .Ki(7) = CANopen_Records(I2002).SubIndex(I1809) / 100
-            .Kp(8) = CANopen_Records(I2002).SubIndex(I180A) / 100
-            .Ki(8) = CANopen_Records(I2002).SubIndex(I180B) / 100
-            .Kp(9) = CANopen_Records(I2002).SubIndex(I2000) / 100
+            .Kp(5) = CANopen_Records(I2002).SubIndex(11) / 100
+            .Ki(5) = CANopen_Records(I2002).SubIndex(12) / 100
+            .Kp(6) = CANopen_Records(I2002).SubIndex(13) / 100
+            .Ki(6) = CANopen_Records(I2002).SubIndex(14) / 100
+            .Kp(7) = CANopen_Records(I2002).SubIndex(15) / 100
+            .Ki(7) = CANopen_Records(I2002).SubIndex(16) / 100
+            .Kp(8) = CANopen_Records(I2002).SubIndex(17) / 100
+            .Ki(8) = CANopen_Records(I2002).SubIndex(18) / 100
+            .Kp(9) = CANopen_Records(I2002).SubIndex(19) / 100
             .Ki(9) = CANopen_Records(I2002).SubIndex(20) / 100
-            .Kp(10) = CANopen_Records(I2002).SubIndex(I2002) / 100
-            .Ki(10) = CANopen_Records(I2002).SubIndex(I2003) / 100
-            .Kp(I1804) = CANopen_Records(I2002).SubIndex(I2004) / 100
-            .Ki(I1804) = CANopen_Records(I2002).SubIndex(I2005) / 100
-            .Kp(I1805) = CANopen_Records(I2002).SubIndex(I3000) / 100
-            .Ki(I1805) = CANopen_Records(I2002).SubIndex(I3001) / 100
-            .Kp(I1806) = CANopen_Records(I2002).SubIndex(I6423) / 100
-            .Ki(I1806) = CANopen_Records(I2002).SubIndex(I6426) / 100
-            .Kp(I1807) = CANopen_Records(I2002).SubIndex(29) / 100
-            .Ki(I1807) = CANopen_Records(I2002).SubIndex(30) / 100
-            .Kp(I1808) = CANopen_Records(I2002).SubIndex(31) / 100
-            .Ki(I1808) = CANopen_Records(I2002).SubIndex(32) / 100
+            .Kp(10) = CANopen_Records(I2002).SubIndex(21) / 100
+            .Ki(10) = CANopen_Records(I2002).SubIndex(22) / 100
+            .Kp(11) = CANopen_Records(I2002).SubIndex(23) / 100
+            .Ki(11) = CANopen_Records(I2002).SubIndex(24) / 100
+            .Kp(12) = CANopen_Records(I2002).SubIndex(25) / 100
+            .Ki(12) = CANopen_Records(I2002).SubIndex(26) / 100
+            .Kp(13) = CANopen_Records(I2002).SubIndex(27) / 100
+            .Ki(13) = CANopen_Records(I2002).SubIndex(28) / 100
+            .Kp(14) = CANopen_Records(I2002).SubIndex(29) / 100
+            .Ki(14) = CANopen_Records(I2002).SubIndex(30) / 100
+            .Kp(15) = CANopen_Records(I2002).SubIndex(31) / 100
+            .Ki(15) = CANopen_Records(I2002).SubIndex(32) / 100
 
             ' Current limits are stored in tenths, so 125 reads as 12.5.
             .AmpLimit(0) = CANopen_Records(I2004).SubIndex(1) / 10
@@ -228,12 +228,12 @@ Partial Module modCANopen
 
             Delta(8) = CANopen_Records(I6426).SubIndex(9)
             Delta(9) = CANopen_Records(I6426).SubIndex(10)
-            Delta(10) = CANopen_Records(I6426).SubIndex(I1804)
-            Delta(I1804) = CANopen_Records(I6426).SubIndex(I1805)
-            Delta(I1805) = CANopen_Records(I6426).SubIndex(I1806)
-            Delta(I1806) = CANopen_Records(I6426).SubIndex(I1807)
-            Delta(I1807) = CANopen_Records(I6426).SubIndex(I1808)
-            Delta(I1808) = CANopen_Records(I6426).SubIndex(I1809)
+            Delta(10) = CANopen_Records(I6426).SubIndex(11)
+            Delta(11) = CANopen_Records(I6426).SubIndex(12)
+            Delta(12) = CANopen_Records(I6426).SubIndex(13)
+            Delta(13) = CANopen_Records(I6426).SubIndex(14)
+            Delta(14) = CANopen_Records(I6426).SubIndex(15)
+            Delta(15) = CANopen_Records(I6426).SubIndex(16)
 
         End With
 
@@ -363,14 +363,14 @@ Partial Module modCANopen
                             WVar(9) = .Kp(4) * 100
                             WVar(10) = .Ki(4) * 100
 
-                            WVar(I1804) = .Kp(5) * 100
-                            WVar(I1805) = .Ki(5) * 100
+                            WVar(11) = .Kp(5) * 100
+                            WVar(12) = .Ki(5) * 100
 
-                            WVar(I1806) = .Kp(6) * 100
-                            WVar(I1807) = .Ki(6) * 100
+                            WVar(13) = .Kp(6) * 100
+                            WVar(14) = .Ki(6) * 100
 
-                            WVar(I1808) = .Kp(7) * 100
-                            WVar(I1809) = .Ki(7) * 100
+                            WVar(15) = .Kp(7) * 100
+                            WVar(16) = .Ki(7) * 100
 
                             WriteSDO(&H2002, CO_ConfigSubState_1, WVar(CO_ConfigSubState_1))
 
@@ -391,32 +391,32 @@ Partial Module modCANopen
                             WVar(9) = .Kp(4) * 100
                             WVar(10) = .Ki(4) * 100
 
-                            WVar(I1804) = .Kp(5) * 100
-                            WVar(I1805) = .Ki(5) * 100
+                            WVar(11) = .Kp(5) * 100
+                            WVar(12) = .Ki(5) * 100
 
-                            WVar(I1806) = .Kp(6) * 100
-                            WVar(I1807) = .Ki(6) * 100
+                            WVar(13) = .Kp(6) * 100
+                            WVar(14) = .Ki(6) * 100
 
-                            WVar(I1808) = .Kp(7) * 100
-                            WVar(I1809) = .Ki(7) * 100
+                            WVar(15) = .Kp(7) * 100
+                            WVar(16) = .Ki(7) * 100
 
-                            WVar(I180A) = .Kp(8) * 100
-                            WVar(I180B) = .Ki(8) * 100
+                            WVar(17) = .Kp(8) * 100
+                            WVar(18) = .Ki(8) * 100
 
-                            WVar(I2000) = .Kp(9) * 100
+                            WVar(19) = .Kp(9) * 100
                             WVar(20) = .Ki(9) * 100
 
-                            WVar(I2002) = .Kp(10) * 100
-                            WVar(I2003) = .Ki(10) * 100
+                            WVar(21) = .Kp(10) * 100
+                            WVar(22) = .Ki(10) * 100
 
-                            WVar(I2004) = .Kp(11) * 100
-                            WVar(I2005) = .Ki(11) * 100
+                            WVar(23) = .Kp(11) * 100
+                            WVar(24) = .Ki(11) * 100
 
-                            WVar(I3000) = .Kp(12) * 100
-                            WVar(I3001) = .Ki(12) * 100
+                            WVar(25) = .Kp(12) * 100
+                            WVar(26) = .Ki(12) * 100
 
-                            WVar(I6423) = .Kp(13) * 100
-                            WVar(I6426) = .Ki(13) * 100
+                            WVar(27) = .Kp(13) * 100
+                            WVar(28) = .Ki(13) * 100
 
                             WVar(29) = .Kp(14) * 100
                             WVar(30) = .Ki(14) * 100
@@ -560,12 +560,12 @@ Partial Module modCANopen
                             WVar(9) = Delta(8)
                             WVar(10) = Delta(9)
 
-                            WVar(I1804) = Delta(10)
-                            WVar(I1805) = Delta(I1804)
-                            WVar(I1806) = Delta(I1805)
-                            WVar(I1807) = Delta(I1806)
-                            WVar(I1808) = Delta(I1807)
-                            WVar(I1809) = Delta(I1808)
+                            WVar(11) = Delta(10)
+                            WVar(12) = Delta(11)
+                            WVar(13) = Delta(12)
+                            WVar(14) = Delta(13)
+                            WVar(15) = Delta(14)
+                            WVar(16) = Delta(15)
 
                     End Select
 

@@ -388,13 +388,13 @@ Partial Module modCANopen
 		Delta(8) = 50
 		Delta(9) = 50
 		Delta(10) = 50
-		' Slots 11 to 15 through the I1804 to I1808 constants, so entries 0 to 15 all become 50
+		' Slots 11 to 15 as well, so entries 0 to 15 all become 50
 		' and Delta(16) is left as it was.
-		Delta(I1804) = 50
-		Delta(I1805) = 50
-		Delta(I1806) = 50
-		Delta(I1807) = 50
-		Delta(I1808) = 50
+		Delta(11) = 50
+		Delta(12) = 50
+		Delta(13) = 50
+		Delta(14) = 50
+		Delta(15) = 50
 		
 	End Sub
 	

@@ -18,17 +18,17 @@ Partial Module modCANopen
         ' Index strings are not reset here; they keep their previous text unless the file sets
         ' them. VB array sizes are upper bounds, so New Integer(5) {} has six slots, 0 to 5, which
         ' is what the sub-index 5 writes below need.
-        CANopen_Records(0).SubIndex = New Integer(1) {}
-        CANopen_Records(1).SubIndex = New Integer(1) {}
-        CANopen_Records(2).SubIndex = New Integer(5) {}
-        CANopen_Records(3).SubIndex = New Integer(5) {}
-        CANopen_Records(4).SubIndex = New Integer(5) {}
-        CANopen_Records(5).SubIndex = New Integer(5) {}
-        CANopen_Records(6).SubIndex = New Integer(5) {}
-        CANopen_Records(7).SubIndex = New Integer(5) {}
-        CANopen_Records(8).SubIndex = New Integer(5) {}
-        CANopen_Records(9).SubIndex = New Integer(5) {}
-        CANopen_Records(10).SubIndex = New Integer(5) {}
+        CANopen_Records(I1015).SubIndex = New Integer(1) {}
+        CANopen_Records(I1017).SubIndex = New Integer(1) {}
+        CANopen_Records(I1400).SubIndex = New Integer(5) {}
+        CANopen_Records(I1401).SubIndex = New Integer(5) {}
+        CANopen_Records(I1402).SubIndex = New Integer(5) {}
+        CANopen_Records(I1403).SubIndex = New Integer(5) {}
+        CANopen_Records(I1404).SubIndex = New Integer(5) {}
+        CANopen_Records(I1800).SubIndex = New Integer(5) {}
+        CANopen_Records(I1801).SubIndex = New Integer(5) {}
+        CANopen_Records(I1802).SubIndex = New Integer(5) {}
+        CANopen_Records(I1803).SubIndex = New Integer(5) {}
         CANopen_Records(I1804).SubIndex = New Integer(5) {}
         CANopen_Records(I1805).SubIndex = New Integer(5) {}
         CANopen_Records(I1806).SubIndex = New Integer(5) {}
@@ -39,7 +39,7 @@ Partial Module modCANopen
         CANopen_Records(I180B).SubIndex = New Integer(5) {}
         CANopen_Records(I2000).SubIndex = New Integer(5) {}
         ' Record 20 takes 2001sub1 to 2001sub8, so its upper bound of 8 cannot shrink.
-        CANopen_Records(20).SubIndex = New Integer(8) {}
+        CANopen_Records(I2001).SubIndex = New Integer(8) {}
         ' An upper bound of 32 covers the 2002 entries sub1 to sub20. These are hexadecimal, so
         ' sub20 is stored at position 32.
         CANopen_Records(I2002).SubIndex = New Integer(32) {}
@@ -50,9 +50,9 @@ Partial Module modCANopen
         CANopen_Records(I3000).SubIndex = New Integer(1) {}
         CANopen_Records(I3001).SubIndex = New Integer(2) {}
         CANopen_Records(I6423).SubIndex = New Integer(1) {}
-        ' The highest position written for 6426 below is SubIndex(I1809), so I180A - 1 must stay
-        ' at or above that index.
-        CANopen_Records(I6426).SubIndex = New Integer(I180A - 1) {}
+        ' The highest position written for 6426 below is SubIndex(16), so the upper bound must
+        ' stay at or above 16.
+        CANopen_Records(I6426).SubIndex = New Integer(16) {}
 
         '*************************************************************************************
         ' Read the Device Configuration File (DCF) and load the values
@@ -341,74 +341,70 @@ Partial Module modCANopen
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
                                     ' Every value line in this method is parsed this way: the text
-                                    ' from position I1808 to the end of the line is converted with
+                                    ' from position 15 to the end of the line is converted with
                                     ' CInt. The key and whatever separates it from the value must
-                                    ' therefore take up exactly the first I1808 characters.
+                                    ' therefore take up exactly the first 15 characters.
                                     ' Contains finds the key anywhere in the line, so it does not
-                                    ' check that layout. A line shorter than I1808 characters
+                                    ' check that layout. A line shorter than 15 characters
                                     ' makes Substring throw ArgumentOutOfRangeException. Text that
                                     ' is not a number throws InvalidCastException. Fractional text
                                     ' is rounded to a whole number, with halves going to the even
                                     ' value.
-                                    CANopen_Records(7).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1800).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1801sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(8).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1801).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1802sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(9).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1802).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1803sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(10).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1803).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1804sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1804).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1804).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1805sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1805).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1805).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1806sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1806).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1806).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1807sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1807).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1807).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1808sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    ' I1808 is used both as the record position and as the
-                                    ' substring offset, so changing it moves both the record this
-                                    ' entry is stored in and where every value is cut from its
-                                    ' line.
-                                    CANopen_Records(I1808).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1808).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1809sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1809).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1809).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                         End Select
@@ -418,49 +414,49 @@ Partial Module modCANopen
                             Case "[1804sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1804).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1804).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1805sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1805).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1805).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1806sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1806).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1806).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1807sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1807).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1807).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1808sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1808).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1808).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[1809sub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I1809).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I1809).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[180Asub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I180A).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I180A).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                             Case "[180Bsub5]"
                                 If l1.Contains("ParameterValue") Then
                                     Dim L = l1.Length
-                                    CANopen_Records(I180B).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                    CANopen_Records(I180B).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                                 End If
 
                                 'network settings
@@ -480,15 +476,15 @@ Partial Module modCANopen
                                 ' Substring(1, 4) drops the opening bracket and keeps four
                                 ' characters, e.g. "[1015]" gives "1015". This relies on each
                                 ' header starting with "[" followed by a four-character index.
-                                CANopen_Records(0).Index = Index.Substring(1, 4)
-                                CANopen_Records(0).SubIndex(0) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1015).Index = Index.Substring(1, 4)
+                                CANopen_Records(I1015).SubIndex(0) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[1017]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(1).Index = Index.Substring(1, 4)
-                                CANopen_Records(1).SubIndex(0) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1017).Index = Index.Substring(1, 4)
+                                CANopen_Records(I1017).SubIndex(0) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         ' Entries 1400 to 1404 are loaded for every hardware ID, into records 2 to
@@ -496,27 +492,27 @@ Partial Module modCANopen
                         Case "[1400sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(2).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1400).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
                         Case "[1401sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(3).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1401).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
                         Case "[1402sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(4).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1402).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
                         Case "[1403sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(5).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1403).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
                         Case "[1404sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(6).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I1404).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
 
 
@@ -528,35 +524,35 @@ Partial Module modCANopen
                         Case "[2000sub1]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2000).Index = "2000"
                                 CANopen_Records(I2000).SubIndex(1) = Val
                             End If
                         Case "[2000sub2]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2000).Index = "2000"
                                 CANopen_Records(I2000).SubIndex(2) = Val
                             End If
                         Case "[2000sub3]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2000).Index = "2000"
                                 CANopen_Records(I2000).SubIndex(3) = Val
                             End If
                         Case "[2000sub4]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2000).Index = "2000"
                                 CANopen_Records(I2000).SubIndex(4) = Val
                             End If
                         Case "[2000sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2000).Index = "2000"
                                 CANopen_Records(I2000).SubIndex(5) = Val
                             End If
@@ -565,54 +561,54 @@ Partial Module modCANopen
                         ' For 2001 the Index text comes from the header line itself, with no
                         ' ParameterValue line needed. The sub entries only fill values.
                         Case "[2001]"
-                            CANopen_Records(20).Index = Index.Substring(1, 4)
+                            CANopen_Records(I2001).Index = Index.Substring(1, 4)
                         Case "[2001sub1]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(1) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(1) = Val
                             End If
                         Case "[2001sub2]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(2) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(2) = Val
                             End If
                         Case "[2001sub3]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(3) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(3) = Val
                             End If
                         Case "[2001sub4]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(4) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(4) = Val
                             End If
                         Case "[2001sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(5) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(5) = Val
                             End If
                         Case "[2001sub6]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(6) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(6) = Val
                             End If
                         Case "[2001sub7]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(7) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(7) = Val
                             End If
                         Case "[2001sub8]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(20).SubIndex(8) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2001).SubIndex(8) = Val
                             End If
 
                         ' As with 2001, the 2002 Index text is set from the header line alone.
@@ -621,55 +617,55 @@ Partial Module modCANopen
                         Case "[2002sub1]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(1) = Val
                             End If
                         Case "[2002sub2]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(2) = Val
                             End If
                         Case "[2002sub3]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(3) = Val
                             End If
                         Case "[2002sub4]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(4) = Val
                             End If
                         Case "[2002sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(5) = Val
                             End If
                         Case "[2002sub6]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(6) = Val
                             End If
                         Case "[2002sub7]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(7) = Val
                             End If
                         Case "[2002sub8]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(8) = Val
                             End If
                         Case "[2002sub9]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(9) = Val
                             End If
                         ' Sub-index names are hexadecimal and the array position is their decimal
@@ -678,144 +674,141 @@ Partial Module modCANopen
                         Case "[2002subA]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(10) = Val
                             End If
                         Case "[2002subB]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                ' From here on, positions come from the named constants I1804 to
-                                ' I6426, mixed with the literals 20, 29, 30, 31 and 32. The same
-                                ' constants also select records in CANopen_Records, so changing
-                                ' one moves both where a record lives and where these entries are
-                                ' stored. Every position must stay within the upper bound of 32.
-                                CANopen_Records(I2002).SubIndex(I1804) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                ' Each position is the sub-index number, and every position must
+                                ' stay within the upper bound of 32.
+                                CANopen_Records(I2002).SubIndex(11) = Val
                             End If
                         Case "[2002subC]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I1805) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(12) = Val
                             End If
                         Case "[2002subD]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I1806) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(13) = Val
                             End If
                         Case "[2002subE]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I1807) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(14) = Val
                             End If
                         Case "[2002subF]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I1808) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(15) = Val
                             End If
                         Case "[2002sub10]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I1809) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(16) = Val
                             End If
                         Case "[2002sub11]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I180A) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(17) = Val
                             End If
                         Case "[2002sub12]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I180B) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(18) = Val
                             End If
                         Case "[2002sub13]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I2000) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(19) = Val
                             End If
                         Case "[2002sub14]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(20) = Val
                             End If
                         Case "[2002sub15]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I2002) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(21) = Val
                             End If
                         Case "[2002sub16]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I2003) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(22) = Val
                             End If
                         Case "[2002sub17]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I2004) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(23) = Val
                             End If
                         Case "[2002sub18]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I2005) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(24) = Val
                             End If
                         Case "[2002sub19]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I3000) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(25) = Val
                             End If
                         Case "[2002sub1A]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I3001) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(26) = Val
                             End If
                         Case "[2002sub1B]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I6423) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(27) = Val
                             End If
                         Case "[2002sub1C]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
-                                CANopen_Records(I2002).SubIndex(I6426) = Val
+                                Dim Val = CInt(l1.Substring(15, L - 15))
+                                CANopen_Records(I2002).SubIndex(28) = Val
                             End If
                         Case "[2002sub1D]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(29) = Val
                             End If
                         Case "[2002sub1E]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(30) = Val
                             End If
                         Case "[2002sub1F]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(31) = Val
                             End If
                         Case "[2002sub20]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2002).SubIndex(32) = Val
                             End If
 
@@ -826,13 +819,13 @@ Partial Module modCANopen
                         Case "[2004sub1]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2004).SubIndex(1) = Val
                             End If
                         Case "[2004sub2]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                Dim Val = CInt(l1.Substring(I1808, L - I1808))
+                                Dim Val = CInt(l1.Substring(15, L - 15))
                                 CANopen_Records(I2004).SubIndex(2) = Val
                             End If
 
@@ -842,14 +835,14 @@ Partial Module modCANopen
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
                                 CANopen_Records(I3000).Index = Index.Substring(1, 4)
-                                CANopen_Records(I3000).SubIndex(0) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I3000).SubIndex(0) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6423]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
                                 CANopen_Records(I6423).Index = Index.Substring(1, 4)
-                                CANopen_Records(I6423).SubIndex(0) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6423).SubIndex(0) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         ' For 6426 the Index text is set only when a ParameterValue line appears
@@ -861,103 +854,102 @@ Partial Module modCANopen
                             End If
 
                         ' 6426 sub-indices are hexadecimal, as for 2002. subA goes to 10, and subB
-                        ' to sub10 go to the positions held by I1804 to I1809, which must stay
-                        ' within the I180A - 1 bound.
+                        ' to sub10 go to 11 to 16, within the upper bound of 16.
                         Case "[6426sub1]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(1) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(1) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub2]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(2) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(2) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub3]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(3) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(3) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub4]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(4) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(4) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub5]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(5) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(5) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub6]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(6) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(6) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub7]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(7) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(7) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub8]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(8) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(8) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426sub9]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(9) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(9) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subA]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(10) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(10) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subB]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1804) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(11) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subC]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1805) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(12) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subD]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1806) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(13) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subE]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1807) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(14) = CInt(l1.Substring(15, L - 15))
                             End If
 
                         Case "[6426subF]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1808) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(15) = CInt(l1.Substring(15, L - 15))
                             End If
 
 
                         Case "[6426sub10]"
                             If l1.Contains("ParameterValue") Then
                                 Dim L = l1.Length
-                                CANopen_Records(I6426).SubIndex(I1809) = CInt(l1.Substring(I1808, L - I1808))
+                                CANopen_Records(I6426).SubIndex(16) = CInt(l1.Substring(15, L - 15))
                             End If
                     End Select
                 Next l1
