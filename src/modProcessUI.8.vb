@@ -92,7 +92,7 @@ Partial Module modProcessUI
             If .cbTempType.SelectedIndex = 0 Then
                 'Conversions perform .1 * ((4096 * (data.[5] and 15) + data.[4]) - 1000
                 ' which uses only the 12-bit resolution for temperature so bits [4095 or 0FFF] and 100 factor
-                ui_lblDPLF2_TEMP = CStr(CStr(CInt((((msg.Data(5) And &HF) << 8) Or msg.Data(4)) * 0.1 - 100))) + " °F"
+                ui_lblDPLF2_TEMP = CStr(CInt((((msg.Data(5) And &HF) << 8) Or msg.Data(4)) * 0.1 - 100)) + " °F"
             Else
                 ' Here the value in °F is first rounded with CInt, then converted. For example,
                 ' Data(5) = 0x07 and Data(4) = 0xD0 give 2000 × 0.1 − 100 = 100 °F, and (100 − 32)
