@@ -507,7 +507,7 @@ Partial Public Class Form1
                         ' Record which index the reply must match and arm its timeout.
                         CO_Index = &H1010
                         CO_TimeoutEN = True
-                        CO_Timeout = 40
+                        CO_Timeout = CO_CONSTTIMEOUT
                     End If
 
                 Case "Button4", "Button5", "Button6"
@@ -545,7 +545,7 @@ Partial Public Class Form1
 
                         CO_Index = &H1011
                         CO_TimeoutEN = True
-                        CO_Timeout = 40
+                        CO_Timeout = CO_CONSTTIMEOUT
                     End If
             End Select
             HaltTxServer = False
@@ -859,7 +859,7 @@ Partial Public Class Form1
                     ' requested every 21st tick, starting again from index 0x1008 and going on to
                     ' 0x1009 and 0x100A. The save and restore buttons reset this count so a poll
                     ' does not follow right after them.
-                    If DeviceInfoTime >= 20 Then
+                    If DeviceInfoTime >= CO_DEVICEINFOTIMEOUT Then
                         DeviceInfoTime = 0
                         CO_Index = &H1008&
                         CO_DeviceName_No = 0

@@ -1467,54 +1467,54 @@ ErrHandler:
             ' A status frame from the controller restarts the node timer at 40. ID(3) is compared
             ' with the base captured at module start plus the current AddressOffset.
             If Data.ID(1) = MSG_J939_STATUS(1) And Data.ID(2) = ControllerAddress And Data.ID(3) = MSG_J939_STATUS(3) + AddressOffset Then
-                NodeTimeout = 40 'Reset the fail timer if we hear a Status message
+                NodeTimeout = NODE_TIMEOUT 'Reset the fail timer if we hear a Status message
             End If
 
 
             ' Only the first matching TPDO timer is reset before processing ends. These checks run
             ' only for IDs already in the table, so the first frame of an ID resets no timer.
             If Data.ID(2) = MSGCO_TPDO1(2) And Data.ID(3) = MSGCO_TPDO1(3) + AddressOffset Then
-                CANopen_TPDO(0).Timeout = 50
+                CANopen_TPDO(0).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO2(2) And Data.ID(3) = MSGCO_TPDO2(3) + AddressOffset Then
-                CANopen_TPDO(1).Timeout = 50
+                CANopen_TPDO(1).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO3(2) And Data.ID(3) = MSGCO_TPDO3(3) + AddressOffset Then
-                CANopen_TPDO(2).Timeout = 50
+                CANopen_TPDO(2).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO4(2) And Data.ID(3) = MSGCO_TPDO4(3) + AddressOffset Then
-                CANopen_TPDO(3).Timeout = 50
+                CANopen_TPDO(3).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO5(2) And Data.ID(3) = MSGCO_TPDO5(3) + AddressOffset Then
-                CANopen_TPDO(4).Timeout = 50
+                CANopen_TPDO(4).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO6(2) And Data.ID(3) = MSGCO_TPDO6(3) + AddressOffset Then
-                CANopen_TPDO(5).Timeout = 50
+                CANopen_TPDO(5).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO7(2) And Data.ID(3) = MSGCO_TPDO7(3) + AddressOffset Then
-                CANopen_TPDO(6).Timeout = 50
+                CANopen_TPDO(6).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO8(2) And Data.ID(3) = MSGCO_TPDO8(3) + AddressOffset Then
-                CANopen_TPDO(7).Timeout = 50
+                CANopen_TPDO(7).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO9(2) And Data.ID(3) = MSGCO_TPDO9(3) + AddressOffset Then
-                CANopen_TPDO(8).Timeout = 50
+                CANopen_TPDO(8).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO10(2) And Data.ID(3) = MSGCO_TPDO10(3) + AddressOffset Then
-                CANopen_TPDO(9).Timeout = 50
+                CANopen_TPDO(9).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
             If Data.ID(2) = MSGCO_TPDO11(2) And Data.ID(3) = MSGCO_TPDO11(3) + AddressOffset Then
-                CANopen_TPDO(10).Timeout = 50
+                CANopen_TPDO(10).Timeout = TPDO_TIMEOUT
                 Exit Sub
             End If
 

@@ -509,7 +509,7 @@ Module modSupport
                 CO_TimeoutEN = True
                 ' This is counted down once per TimedEvent tick. Reaching 0 only disarms the
                 ' timeout and does not resend anything.
-                CO_Timeout = 40
+                CO_Timeout = CO_CONSTTIMEOUT
             End If
         End With
     End Sub
@@ -563,7 +563,7 @@ Module modSupport
                                 ' This gives 140 timer ticks during which TimedEvent keeps
                                 ' checking write replies. Once it has counted down to 0, both
                                 ' button colours return to transparent.
-                                NodeTimeout = 140
+                                NodeTimeout = CO_ONLINETIMEOUT
 
 
                                 ' The chain is name, then hardware version, then software version
