@@ -543,7 +543,7 @@ Partial Public Class Form1
         frmMonitor.Show()
     End Sub
 
-    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles bntResetEEPROM.Click
+    Private Sub bntResetEEPROM_Click(sender As System.Object, e As System.EventArgs) Handles bntResetEEPROM.Click
         If Connected = True Then
             If (MsgBox("Are you sure you want to reset EEPROM?" & vbCrLf & "You may need to adjust the address offset to regain communication.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
                 ' Disabled for the duration so a second click cannot start another reset.

@@ -648,7 +648,7 @@ Partial Public Class Form1
     ''' Each assignment raises cbPort1HWCnfg_SelectedIndexChanged when the index actually changes,
     ''' so UpdatePortFields30 can run up to eight times per click.
     ''' </summary>
-    Private Sub Button8_Click_1(sender As Object, e As EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         cbPort1HWCnfg.SelectedIndex = 0
         cbPort2HWCnfg.SelectedIndex = 0
         cbPort3HWCnfg.SelectedIndex = 0
