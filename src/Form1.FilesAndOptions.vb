@@ -101,7 +101,7 @@ Partial Public Class Form1
             'Only works with Ports 1 and 3 being digital output
 
             If PortConfig(5) = 8 Or PortConfig(7) = 8 Then
-                tempByte = tempByte And &H1
+                tempByte = tempByte Or &H1
             Else
                 tempByte = tempByte And &HFC
             End If
@@ -487,10 +487,15 @@ Partial Public Class Form1
                                 End If
 
                                 ' Each counter line is set point, on, reset, rollover, output
-                                ' link, as in "1000,True,False,False,True". Only the Cnt fields
-                                ' are set here. SendCounterCnfg reads the counter controls
-                                ' instead, so it sends the control values, not these.
+                                ' link, as in "1000,True,False,False,True". The counter controls
+                                ' get them first, since SendCounterCnfg copies the controls into
+                                ' the Cnt fields, and then the Cnt fields.
                                 Dim pData() As String = readText(68).Split(",")
+                                nmCnt7ASetPoint.Value = CInt(pData(0))
+                                cbCnt7AOn.Checked = CBool(pData(1))
+                                cbCnt7AReset.Checked = CBool(pData(2))
+                                cbCnt7AOverFlow.Checked = CBool(pData(3))
+                                cbCnt7AOutput.Checked = CBool(pData(4))
                                 CntSetPoint7 = CInt(pData(0))
                                 CntOnOff7 = CBool(pData(1))
                                 CntReset7 = CBool(pData(2))
@@ -498,6 +503,11 @@ Partial Public Class Form1
                                 CntOutLink7 = CBool(pData(4))
 
                                 pData = readText(69).Split(",")
+                                nmCnt8ASetPoint.Value = CInt(pData(0))
+                                cbCnt8AOn.Checked = CBool(pData(1))
+                                cbCnt8AReset.Checked = CBool(pData(2))
+                                cbCnt8AOverFlow.Checked = CBool(pData(3))
+                                cbCnt8AOutput.Checked = CBool(pData(4))
                                 CntSetPoint8 = CInt(pData(0))
                                 CntOnOff8 = CBool(pData(1))
                                 CntReset8 = CBool(pData(2))

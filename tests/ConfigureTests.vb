@@ -119,6 +119,10 @@ Public Class ConfigureTests
             FocusAsUser(f, f.cbCnt7AReset)
             f.cbCnt7AReset.Checked = True
             Assert.Equal("18EFE0D1#5705000000000000", bus.WaitFor("18EFE0D1#57"))
+            ' Port 3B in counter mode sets bit 0 of byte 3.
+            modSupport.PortConfig(5) = 8
+            f.cbCnt7AReset.Checked = False
+            Assert.Equal("18EFE0D1#5701000100000000", bus.WaitFor("18EFE0D1#57"))
         End Using
     End Sub
 End Class

@@ -84,6 +84,8 @@ Public Class FileTests
         Assert.Equal(42D, f.numUserID.Value)
         Assert.Equal({1000, 0}, {f.CntSetPoint7, f.CntSetPoint8})
         Assert.Equal({True, False, True}, {f.CntOnOff7, f.CntOnOff8, f.CntRollOver8})
+        Assert.Equal({1000D, 0D}, {f.nmCnt7ASetPoint.Value, f.nmCnt8ASetPoint.Value})
+        Assert.Equal({True, True}, {f.cbCnt7AOn.Checked, f.cbCnt8AOverFlow.Checked})
         Assert.Equal({30D, 50D, 120D}, {f.numTxDIGIN.Value, f.numTxAD2.Value, f.numTxAD4.Value})
         Assert.Equal("PWMi - Kp: 1.50 Ki: 0.25", f.bCnfg1A.Text)
         Assert.Equal(4000D, f.nmCmd2A.Maximum)
