@@ -488,8 +488,8 @@ Partial Public Class Form1
 
                                 ' Each counter line is set point, on, reset, rollover, output
                                 ' link, as in "1000,True,False,False,True". The counter controls
-                                ' get them first, since SendCounterCnfg copies the controls into
-                                ' the Cnt fields, and then the Cnt fields.
+                                ' get them before the Cnt fields do: a focused control's handler
+                                ' runs SendCounterCnfg, which copies the controls into the fields.
                                 Dim pData() As String = readText(68).Split(",")
                                 nmCnt7ASetPoint.Value = CInt(pData(0))
                                 cbCnt7AOn.Checked = CBool(pData(1))
